@@ -1,0 +1,56 @@
+Partial Class frmConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents RadPageView1 As Telerik.WinControls.UI.RadPageView
+    Friend WithEvents System_page As Telerik.WinControls.UI.RadPageViewPage
+    Friend WithEvents Ethernet_page As Telerik.WinControls.UI.RadPageViewPage
+    Friend WithEvents Comm_page As Telerik.WinControls.UI.RadPageViewPage
+    Friend WithEvents AnalogIn_page As Telerik.WinControls.UI.RadPageViewPage
+    Friend WithEvents AnalogOut_page As Telerik.WinControls.UI.RadPageViewPage
+    Friend WithEvents DigitalIn_page As Telerik.WinControls.UI.RadPageViewPage
+    Friend WithEvents DigitalOut_page As Telerik.WinControls.UI.RadPageViewPage
+    Friend WithEvents Type_txt As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents update_btn As Telerik.WinControls.UI.RadButton
+    Friend WithEvents start_btn As Telerik.WinControls.UI.RadButton
+    Friend WithEvents stop_btn As Telerik.WinControls.UI.RadButton
+    Friend WithEvents Prog_group As Telerik.WinControls.UI.RadGroupBox
+    Friend WithEvents Nomemod_txt As System.Windows.Forms.TextBox
+    Friend WithEvents IDmod_txt As System.Windows.Forms.TextBox
+    Friend WithEvents AddressProg_txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Address_btn As Telerik.WinControls.UI.RadButton
+    Friend WithEvents Modulo_btn As Telerik.WinControls.UI.RadButton
+    Friend WithEvents RTCC_group As Telerik.WinControls.UI.RadGroupBox
+    Friend WithEvents RadButton2 As Telerik.WinControls.UI.RadButton
+    Friend WithEvents RadButton3 As Telerik.WinControls.UI.RadButton
+    Friend WithEvents Ora As Telerik.WinControls.UI.RadDateTimePicker
+    Friend WithEvents Data As Telerik.WinControls.UI.RadDateTimePicker
+    Friend WithEvents RTCC_btn As Telerik.WinControls.UI.RadButton
+    Friend WithEvents Events_group As Telerik.WinControls.UI.RadGroupBox
+    Friend WithEvents PowerUp_check As System.Windows.Forms.CheckBox
+    Friend WithEvents WatchDog_check As System.Windows.Forms.CheckBox
+    Friend WithEvents Timeout_btn As Telerik.WinControls.UI.RadButton
+    Friend WithEvents Timeout_txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Watchdog_group As Telerik.WinControls.UI.RadGroupBox
+    Friend WithEvents EnWatchDog_check As System.Windows.Forms.CheckBox
+    Friend WithEvents Display_group As Telerik.WinControls.UI.RadGroupBox
+    Friend WithEvents BarContrasto As Telerik.WinControls.UI.RadHScrollBar
+    Friend WithEvents BarLuminosita As Telerik.WinControls.UI.RadHScrollBar
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Display_btn As Telerik.WinControls.UI.RadButton
+    Friend WithEvents Ethernet_group As Telerik.WinControls.UI.RadGroupBox
+    Friend WithEvents NetBiosName_txt As System.Windows.Forms.TextBox
+    Friend WithEvents DNS2_txt4 As System.Windows.Forms.TextBox
+    Friend WithEvents DNS2_txt3 As System.Windows.Forms.TextBox
+    Friend WithEvents DNS2_txt2 As System.Windows.Forms.TextBox
+    Friend WithEvents DNS2_txt1 As System.Windows.Forms.TextBox
+    Friend WithEvents DNS1_txt4 As System.Windows.Forms.TextBox
+    Friend WithEvents DNS1_txt3 As System.Windows.Forms.TextBox
+    Friend WithEvents DNS1_txt2 As System.Windows.Forms.TextBox
+End Class

@@ -700,8 +700,8 @@ Public Class Generic
         richiestaTx.Add(indMsb)
         richiestaTx.Add(valori.Count)
 
-        For Each val In valori
-            richiestaTx.Add(Convert.ToInt16(val))
+        For Each valore As Byte In valori
+            richiestaTx.Add(Convert.ToInt16(valore))
         Next
         Dim Result As Byte() = Transmit(richiestaTx, ind)
 
@@ -816,8 +816,8 @@ Public Class Generic
         richiestaTx.Add(nRegMsb)
         richiestaTx.Add(nRegLsb)
         richiestaTx.Add(valori.Count)
-        For Each val In valori
-            richiestaTx.Add(Convert.ToInt16(val))
+        For Each valore As Byte In valori
+            richiestaTx.Add(Convert.ToInt16(valore))
         Next
         Dim Result As Byte() = Transmit(richiestaTx, ind)
 
@@ -860,6 +860,13 @@ Public Class Generic
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Reads an image through the file system, so that the paths written with "\" open under Mono too.
+    ''' </summary>
+    Public Shared Function LoadImage(path As String) As Image
+        Return Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(path)))
+    End Function
 
     Public Shared Sub writelog(text As String)
         writeFileLog(text)

@@ -8,7 +8,7 @@ Partial Public Class frmConfig
     ''' Loads the settings form: fills the model and data-format lists, then takes the address and
     ''' firmware code from controller.xml and selects the matching model.
     ''' </summary>
-    Private Sub frmConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetLanguage()
 
         ' The model list is only filled here when Cliente is "Lanroza"; the SelectedIndex values

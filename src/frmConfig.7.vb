@@ -488,9 +488,9 @@ Partial Public Class frmConfig
             update_btn.Enabled = True
         End If
     End Sub
-    Private Sub FormConfig_FormClosing(sender As Object, e As FormClosingEventArgs)
-        If singleupdate = False Then
-            singleupdate = True
+    Private Sub FormConfig_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If singleupdate = True Then
+            singleupdate = False
             If threadUpdate IsNot Nothing Then
                 threadUpdate.Abort()
             End If

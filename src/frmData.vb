@@ -271,7 +271,7 @@ Public Class frmData
                                     Next
                                     'default per combo
                                     If ele2.GetAttribute("default") <> "" Then
-                                        pippoCB.Text = pippoCB.Items.IndexOf(ele2.GetAttribute("default")).ToString
+                                        pippoCB.Tag = ele2.GetAttribute("default")
                                     End If
 
                                     AddHandler pippoCB.KeyPress, AddressOf cbValue_KeyPress
@@ -429,14 +429,14 @@ Public Class frmData
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.StartPosition = FormStartPosition.CenterScreen
 
-        ' Every combo whose name contains "_value" is reset to no selection and empty text, which
-        ' overrides any default set while building. The values saved in Dati.xml are applied
-        ' afterwards in frmData_Load.
+        ' Every combo whose name contains "_value" is reset to empty text and to its default item
+        ' (kept in Tag while building), or to no selection. The values saved in Dati.xml are
+        ' applied afterwards in frmData_Load.
         For Each c In Me.Controls
             If TypeOf (c) Is ComboBox Then
                 If CType(c, ComboBox).Name.Contains("_value") Then
                     CType(c, ComboBox).Text = ""
-                    CType(c, ComboBox).SelectedIndex = -1
+                    CType(c, ComboBox).SelectedIndex = CType(c, ComboBox).FindStringExact(CType(c, ComboBox).Tag)
                 End If
             End If
 
@@ -752,16 +752,16 @@ Public Class frmData
                 For Each ctrl In Me.Controls
                     If TypeOf (ctrl) Is ComboBox Then
                         ' After saving, each used register is recorded. Constant types (K_),
-                        ' "Direct" and "Swap" are left out. Split takes the text before the first
-                        ' underscore, so only the _value of a one-word label is found here.
+                        ' "Direct" and "Swap" are left out. The _value of the same label holds
+                        ' the register.
                         If CType(ctrl, ComboBox).Name.Contains("_type") And Not CType(ctrl, ComboBox).Text.StartsWith("K_") And Not CType(ctrl, ComboBox).Text.Contains("Direct") And Not CType(ctrl, ComboBox).Text.Contains("Swap") Then
-                            Dim cTypeValue = Controls.Find(CType(ctrl, ComboBox).Name.Split("_"c)(0) & "_value", True).FirstOrDefault
+                            Dim cTypeValue = Controls.Find(CType(ctrl, ComboBox).Name.Replace("_type", "_value"), True).FirstOrDefault
 
                             If cTypeValue IsNot Nothing Then
                                 If TypeOf (cTypeValue) Is ComboBox Then
                                     Dim rp As New RegisterLineInUse
                                     rp.IdFunzione = shapeid
-                                    Integer.TryParse(CType(Controls.Find(CType(ctrl, ComboBox).Name.Split("_"c)(0) & "_value", True).First, ComboBox).Text, rp.Registro)
+                                    Integer.TryParse(CType(cTypeValue, ComboBox).Text, rp.Registro)
                                     rp.TipoDato = CType(ctrl, ComboBox).SelectedValue
 
                                     ' Text that does not parse leaves Registro at 0, and 0 is

@@ -3,8 +3,6 @@ Imports MindFusion.Diagramming
 Partial Public Class frmDiagram
     Inherits System.Windows.Forms.Form
 
-    Private Property listaScheduler As List(Of Scheduler)
-    Private Property messageCompile As String
 
     ' *** procedura di compilazione 
     Private Function CompileForDownload(ByVal myDiagram As MindFusion.Diagramming.DiagramDocument) As Boolean

@@ -11,10 +11,6 @@ Partial Public Class frmDiagram
    Inherits System.Windows.Forms.Form
    'creo un nuova istanza di register
 
-   Private Property IFcase As List(Of DiagramLink)
-   Private Property shapes_simulation As List(Of ShapeNode)
-   Private Property lineslist As List(Of RegisterLine)
-   Private Property messageCompile As String
 
    Private Function VerificaCoerenzaBlocchiFirmware() As Boolean
       devFirmware = getFirmwareCode()
@@ -154,7 +150,6 @@ Partial Public Class frmDiagram
       LogButton.Text = "Hide Log"
       RiposizionaPannello3()
    End Sub
-   Private Property OverlayLogPanel As System.Nullable(Of Boolean)
    Private Sub RiposizionaPannello3()
       ' The option is read once and cached. optionsButton_click reloads it after the settings are
       ' confirmed.

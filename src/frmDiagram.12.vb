@@ -17,7 +17,6 @@ Imports System.Math
 Partial Public Class frmDiagram
     Inherits System.Windows.Forms.Form
 
-    Private Property messageCompile As String
 
 #Region "Gestione Nodi Commenti"
     Private Sub AggiungiNodiCommento(ByRef diagram As Diagram, Optional ByRef nodeList As DiagramNodeCollection = Nothing)
@@ -51,8 +50,8 @@ Partial Public Class frmDiagram
             Next
         End If
 
-        For Each nodes In NodeMoved
-            Dim nodeText As String = nodes.ToString
+        For Each nodoMosso In NodeMoved
+            Dim nodeText As String = nodoMosso.ToString
             Dim txtDescrizione As String = ""
             ' Existing comment nodes are found by "commentInfo"/"commentIcone" + block id and
             ' reused instead of created again.
@@ -61,7 +60,7 @@ Partial Public Class frmDiagram
                 nodoInfoComment = New NodeCommentoInfo(diagram)
                 ' The info node sits 20 units right of the block, level with its top, 40 x 13
                 ' units. The icon node is placed directly beneath it.
-                nodoInfoComment.Bounds = New RectangleF(diagram.FindNodeById(nodes).Bounds.X + 20.0F, diagram.FindNodeById(nodes).Bounds.Y, 40, 13)
+                nodoInfoComment.Bounds = New RectangleF(diagram.FindNodeById(nodoMosso).Bounds.X + 20.0F, diagram.FindNodeById(nodoMosso).Bounds.Y, 40, 13)
                 nodoInfoComment.AllowIncomingLinks = False
                 nodoInfoComment.AllowOutgoingLinks = False
                 nodoInfoComment.EnabledHandles = MindFusion.Diagramming.AdjustmentHandles.None
@@ -75,7 +74,7 @@ Partial Public Class frmDiagram
             If NodoImmaginiComment Is Nothing Then
 
                 NodoImmaginiComment = New NodeCommentoIcone(diagram)
-                NodoImmaginiComment.Bounds = New RectangleF(diagram.FindNodeById(nodes).Bounds.X + 20.0F, diagram.FindNodeById(nodes).Bounds.Y + 13.0F, 40, 7)
+                NodoImmaginiComment.Bounds = New RectangleF(diagram.FindNodeById(nodoMosso).Bounds.X + 20.0F, diagram.FindNodeById(nodoMosso).Bounds.Y + 13.0F, 40, 7)
                 NodoImmaginiComment.AllowIncomingLinks = False
                 NodoImmaginiComment.AllowOutgoingLinks = False
 
@@ -88,9 +87,9 @@ Partial Public Class frmDiagram
                 NodoImmaginiComment.Id = idNodoprgicone
 
                 'stabilisco la gerarchia e di posizionamento dei nodi associati
-                nodoInfoComment.AttachTo(diagram.FindNodeById(nodes), AttachToNode.TopRight)
+                nodoInfoComment.AttachTo(diagram.FindNodeById(nodoMosso), AttachToNode.TopRight)
 
-                Dim piana As DiagramNode = diagram.FindNodeById(nodes)
+                Dim piana As DiagramNode = diagram.FindNodeById(nodoMosso)
                 piana.AttachTo(NodoImmaginiComment, AttachToNode.BottomRight)
 
 
@@ -126,7 +125,7 @@ Partial Public Class frmDiagram
             For Each azione As XmlElement In xlAzioni
                 ' An action applies to a block when its "function" attribute equals the block's
                 ' Tag.
-                If azione.GetAttribute("function") = diagram.FindNodeById(nodes).Tag Then
+                If azione.GetAttribute("function") = diagram.FindNodeById(nodoMosso).Tag Then
                     Dim xLabels As XmlNodeList = azione.SelectNodes("form/label")
                     For Each [label] As XmlElement In xLabels
                         If [label].GetAttribute("inLabel") = "true" Then
@@ -138,7 +137,7 @@ Partial Public Class frmDiagram
                             For Each nodoInside As XmlElement In xlNodi
                                 ' Dati.xml holds the per-block attributes, matched to the block by
                                 ' its "id".
-                                If nodoInside.GetAttribute("id") = diagram.FindNodeById(nodes).Id.ToString Then
+                                If nodoInside.GetAttribute("id") = diagram.FindNodeById(nodoMosso).Id.ToString Then
                                     For Each att As XmlElement In nodoInside
                                         Dim attName As String = att.GetAttribute("name")
                                         'recupero breakpoint
@@ -187,8 +186,8 @@ Partial Public Class frmDiagram
             ' Four or more fields widen both nodes from 40 to 60 units. The info node keeps its
             ' 13-unit height, and the icon node stays 7 units high, 13 below it.
             If nCampi.Count >= 4 Then
-                nodoInfoComment.Bounds = New RectangleF(diagram.FindNodeById(nodes).Bounds.X + 20.0F, diagram.FindNodeById(nodes).Bounds.Y, 60, 13)
-                NodoImmaginiComment.Bounds = New RectangleF(diagram.FindNodeById(nodes).Bounds.X + 20.0F, diagram.FindNodeById(nodes).Bounds.Y + 13.0F, 60, 7)
+                nodoInfoComment.Bounds = New RectangleF(diagram.FindNodeById(nodoMosso).Bounds.X + 20.0F, diagram.FindNodeById(nodoMosso).Bounds.Y, 60, 13)
+                NodoImmaginiComment.Bounds = New RectangleF(diagram.FindNodeById(nodoMosso).Bounds.X + 20.0F, diagram.FindNodeById(nodoMosso).Bounds.Y + 13.0F, 60, 7)
             End If
             For i As Integer = 0 To (nCampi.Count - 1)
                 ' The first three fields go to Text1 and the rest to Text2. Removing "%R" from
@@ -205,13 +204,13 @@ Partial Public Class frmDiagram
             Next
 
             If BPresent = True Then
-                NodoImmaginiComment.ImageBreakpoint = Image.FromFile(My.Settings.IconaBreakpoint)
+                NodoImmaginiComment.ImageBreakpoint = LoadImage(My.Settings.IconaBreakpoint)
             Else
                 NodoImmaginiComment.ImageBreakpoint = Nothing
             End If
 
             If IsComment = True Then
-                NodoImmaginiComment.ImageCommento = Nothing
+                NodoImmaginiComment.ImageCommento = LoadImage(My.Settings.IconaCommento)
             Else
                 NodoImmaginiComment.ImageCommento = Nothing
             End If
@@ -235,12 +234,12 @@ Partial Public Class frmDiagram
         Next
         ' Ids are gathered first and removed afterwards, so the loop never changes the collection
         ' it is enumerating.
-        For Each nodes In NodeToRemove
+        For Each idNodo In NodeToRemove
             ' The delete handlers are detached around each removal so NodeDeleting/NodeDeleted
             ' logic does not run for comment nodes, then reattached.
             RemoveHandler diagram.NodeDeleting, AddressOf NodeDeleting
             RemoveHandler diagram.NodeDeleted, AddressOf NodeDeleted
-            diagram.Nodes.Remove(diagram.FindNodeById(nodes))
+            diagram.Nodes.Remove(diagram.FindNodeById(idNodo))
             AddHandler diagram.NodeDeleting, AddressOf NodeDeleting
             AddHandler diagram.NodeDeleted, AddressOf NodeDeleted
         Next
@@ -256,10 +255,10 @@ Partial Public Class frmDiagram
                     NodeToRemove.Add(nodo.Id)
                 End If
             Next
-            For Each nodes In NodeToRemove
+            For Each idNodo In NodeToRemove
                 RemoveHandler CType(diagramOrNodecollection, Diagram).NodeDeleting, AddressOf NodeDeleting
                 RemoveHandler CType(diagramOrNodecollection, Diagram).NodeDeleted, AddressOf NodeDeleted
-                CType(diagramOrNodecollection, Diagram).Nodes.Remove(CType(diagramOrNodecollection, Diagram).FindNodeById(nodes))
+                CType(diagramOrNodecollection, Diagram).Nodes.Remove(CType(diagramOrNodecollection, Diagram).FindNodeById(idNodo))
                 AddHandler CType(diagramOrNodecollection, Diagram).NodeDeleting, AddressOf NodeDeleting
                 AddHandler CType(diagramOrNodecollection, Diagram).NodeDeleted, AddressOf NodeDeleted
             Next

@@ -150,8 +150,6 @@ Partial Public Class frmDiagram
         Return num
     End Function
 
-    Private Property ListaXmlNodePerCopia As List(Of XmlNode)
-    Private Property cont As Integer
 
 #Region "contextMenu funzioni utili"
 
@@ -319,10 +317,6 @@ Partial Public Class frmDiagram
 #End Region
 
 #Region "REGISTER VIEW"
-    ''' <summary>
-    ''' Lista contenenti TUTTE le variabili,classi ed interfacce dell'utente del progetto corrente
-    ''' </summary>
-    Private Property lineslist As List(Of RegisterLine)
 
 
     ''' <summary>
@@ -345,7 +339,6 @@ Partial Public Class frmDiagram
 
 #Region "WATCH"
 
-    Private Property reglistWatch As List(Of RegisterLine)
 
     ''' <summary>
     ''' bottone che crea nuova finestra di watch e poichè verrà visualizzata questa finestra non modale di dialogo,sarà possibile modificare elementi del watch
@@ -385,10 +378,6 @@ Partial Public Class frmDiagram
 
 #Region "LOG"
 
-    ''' <summary>
-    ''' variabile che contiene il messaggio di errore
-    ''' </summary>
-    Private Property messageCompile As String
 
     ''' <summary>
     ''' bottone che crea comparsa il pannello che mostra il log dell'applicazione

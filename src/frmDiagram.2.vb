@@ -6,21 +6,11 @@ Partial Public Class frmDiagram
     Private Property BPnode As ShapeNode
     Private Property pathFile As String
     Private Property listViewItem As System.Windows.Forms.ListViewItem
-    Private Property cont As Integer
     Private Property contLinkIf As Integer
-    Private Property IFcase As List(Of DiagramLink)
-    Private Property shapes_simulation As List(Of ShapeNode)
     Private Property defaultcolor As MindFusion.Drawing.Brush
-    Private Property lineslist As List(Of RegisterLine)
-    Private Property linesWatchlist As List(Of RegisterLine)
     Private Property registerLenth As Integer
     Private Property selected As NodeProps
-    Private Property reglistWatch As List(Of RegisterLine)
-    Private Property listaScheduler As List(Of Scheduler)
-    Private Property table As Tables
-    Private Property messageCompile As String
     Private Property OverlayLogPanel As Boolean?
-    Private Property ListaXmlNodePerCopia As List(Of System.Xml.XmlNode)
 
     Private Sub FrmDiagramClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' closeMain is set when the start dialog is cancelled, so Application.Exit closes without
@@ -132,6 +122,7 @@ Partial Public Class frmDiagram
         AddHandler d.LinkDeleting, AddressOf DeleteLink
         AddHandler d.NodeDeactivated, AddressOf NodeDeactivated
         AddHandler d.NodeClicked, AddressOf NodeActivated
+        AddHandler d.NodePointed, AddressOf NodePointed
         AddHandler d.NodeDoubleClicked, AddressOf NodeDoubleClicked
         AddHandler d.NodeDeleting, AddressOf NodeDeleting
         AddHandler d.NodeDeleted, AddressOf NodeDeleted

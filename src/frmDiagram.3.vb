@@ -436,12 +436,12 @@ Partial Public Class frmDiagram
             Next
 
             If booleanBreakpoinIsTrue = True Then
-                nodeCommentoIcona.ImageBreakpoint = Image.FromFile(My.Settings.IconaBreakpoint)
+                nodeCommentoIcona.ImageBreakpoint = LoadImage(My.Settings.IconaBreakpoint)
             Else
                 nodeCommentoIcona.ImageBreakpoint = Nothing
             End If
             If booleanCommentoIsTrue = True Then
-                nodeCommentoIcona.ImageCommento = Nothing
+                nodeCommentoIcona.ImageCommento = LoadImage(My.Settings.IconaCommento)
             Else
                 nodeCommentoIcona.ImageCommento = Nothing
             End If
@@ -462,7 +462,7 @@ Partial Public Class frmDiagram
                 (Not PaginheAperte.Exists(Function(titolo) titolo = paginaCollegata)) And paginaCollegata <> String.Empty) Then        'se apro un pannello chiamato ed effettivamente lo apro
                 Dim fogli_xml As New MindFusion.Diagramming.DiagramPage
                 fogli_xml.Title = paginaCollegata  'con pagine già aperte CONFRONTO
-                fogli_xml.Tag = ""
+                fogli_xml.Tag = fogli_xml.Title
                 tabbeddiagramview_graph.Document.Pages.Add(fogli_xml)
 
                 'fa schifo e non ottimizzata ma non stiamo a stare a fare i super mega architetti

@@ -13,8 +13,6 @@ Imports Telerik.WinControls.UI
 Partial Public Class frmDiagram
     Inherits System.Windows.Forms.Form
 
-    Private lineslist As List(Of RegisterLine)
-    Private registerLenth As Integer
 
     Public Sub NodeDeleted(ByVal sender As Object, ByVal e As MindFusion.Diagramming.NodeEventArgs)
         ' The handler is detached while comment nodes are removed below, so their removal does not
@@ -262,7 +260,7 @@ Partial Public Class frmDiagram
                     End Select
 
                     ' Every icon is scaled to 24x24 whatever the source size.
-                    Dim icon As Bitmap = New Bitmap(Image.FromFile(My.Settings.Directory & buttonnode.GetAttribute("ImageUrl")), New Size(24, 24))
+                    Dim icon As Bitmap = New Bitmap(LoadImage(My.Settings.Directory & buttonnode.GetAttribute("ImageUrl")), New Size(24, 24))
 
                     CType(button, RadButtonItem).Image = icon
                     CType(button, RadButtonItem).ImageAlignment = ContentAlignment.TopCenter
@@ -357,7 +355,7 @@ Partial Public Class frmDiagram
                 Dim displayname As String = Generic.GetResource(ribbon_group.GetAttribute("displayName"))
 
 
-                Dim fileImage As Image = Image.FromFile(My.Settings.Directory & "immagini\funzioni\" & imageName)         'estrae immagine da file passato
+                Dim fileImage As Image = LoadImage(My.Settings.Directory & "immagini\funzioni\" & imageName)         'estrae immagine da file passato
 
 
                 '''''''''''DETERMINA NOME DISPOSITIVO
@@ -441,7 +439,6 @@ Partial Public Class frmDiagram
         CType(sender, ListView).DoDragDrop(e.Item, DragDropEffects.Copy)
     End Sub
 
-    Private listViewItem As ListViewItem
 
     Private Sub listView1_DragLeave(ByVal sender As Object, ByVal e As EventArgs)
 
@@ -474,7 +471,7 @@ Partial Public Class frmDiagram
         ' The function key goes in Tag, and the palette item's Tag holds the image file name.
         node.Tag = listViewItem.ImageKey
         node.Text = ""
-        node.Image = Image.FromFile(My.Settings.Directory + "immagini\funzioni\" + listViewItem.Tag)
+        node.Image = LoadImage(My.Settings.Directory + "immagini\funzioni\" + listViewItem.Tag)
         node.ImageAlign = MindFusion.Drawing.ImageAlign.Stretch
 
         node.EnabledHandles = MindFusion.Diagramming.AdjustmentHandles.None

@@ -40,8 +40,8 @@ Partial Public Class frmDiagram
                 OpenDiagram()
             Case "Close"
                 'scollego prima la seriale
-                If ConnectionType = ConnectionType.Seriale Then
-                    SerialPort.Close()
+                If ConnectionType = ConnectionType.Seriale AndAlso Generic.SerialPort IsNot Nothing Then
+                    Generic.SerialPort.Close()
                 End If
                 If tabbeddiagramview_graph.Document.Dirty = True Then
 
@@ -65,6 +65,7 @@ Partial Public Class frmDiagram
                 Dim PagePrincipale As New DiagramPage
                 PagePrincipale.Title = "main"
                 tabbeddiagramview_graph.Document.Pages().Add(PagePrincipale)
+                pathFile = ""
                 LoadFrmDiagram(Me, EventArgs.Empty)
 
             Case "Save"
@@ -87,7 +88,7 @@ Partial Public Class frmDiagram
                         Dim doc As New XmlDocument()
                         doc.XmlResolver = Nothing
                         Try
-                            If Not File.Exists(fileNameDocumento) Then
+                            If File.Exists(fileNameDocumento) Then
                                 doc.Load(fileNameDocumento)
                             End If
                         Catch ex As Exception
@@ -344,8 +345,8 @@ Partial Public Class frmDiagram
                     Exit Sub
                 Else
                     Dim result As New frmDownload(0)  '0 download view, 1 chiudi form
-                    ' Firmware 9560 and 9570 get no logger option, and the ping result is ignored
-                    ' for them. Firmware 9BB0, 9BB3 and 9BA6 always download the logger. Any other
+                    ' Firmware 9560 and 9570 get no logger option, and they are not pinged.
+                    ' Firmware 9BB0, 9BB3 and 9BA6 always download the logger. Any other
                     ' firmware leaves the checkbox as the dialog set it.
                     If devFirmware = "9560" Or devFirmware = "9570" Then
                         result.Logger_checkbox.Enabled = False
@@ -354,10 +355,7 @@ Partial Public Class frmDiagram
                         result.Logger_checkbox.Enabled = False
                         result.Logger_checkbox.Checked = True
                     End If
-                    Dim Status As Boolean = My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
-                    If devFirmware = "9560" Or devFirmware = "9570" Then
-                        Status = True
-                    End If
+                    Dim Status As Boolean = devFirmware = "9560" OrElse devFirmware = "9570" OrElse My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
                     ' A failed ping marks the device disconnected and aborts before the dialog
                     ' opens.
                     If Status = False Then
@@ -377,10 +375,7 @@ Partial Public Class frmDiagram
                             ' The device is pinged again before each transfer, and in case 3
                             ' between the two transfers. A device that drops between steps stops
                             ' the sequence without sending the rest.
-                            Status = My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
-                            If devFirmware = "9560" Or devFirmware = "9570" Then
-                                Status = True
-                            End If
+                            Status = devFirmware = "9560" OrElse devFirmware = "9570" OrElse My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
                             If Status = False Then
                                 MessageBox.Show(Generic.GetResource("810"))
                                 isConnected = False
@@ -396,10 +391,7 @@ Partial Public Class frmDiagram
                             Next
 
                         Case 2
-                            Status = My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
-                            If devFirmware = "9560" Or devFirmware = "9570" Then
-                                Status = True
-                            End If
+                            Status = devFirmware = "9560" OrElse devFirmware = "9570" OrElse My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
                             If Status = False Then
                                 MessageBox.Show(Generic.GetResource("810"))
                                 isConnected = False
@@ -408,20 +400,14 @@ Partial Public Class frmDiagram
                             DownloadScheduler()
 
                         Case 3
-                            Status = My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
-                            If devFirmware = "9560" Or devFirmware = "9570" Then
-                                Status = True
-                            End If
+                            Status = devFirmware = "9560" OrElse devFirmware = "9570" OrElse My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
                             If Status = False Then
                                 MessageBox.Show(Generic.GetResource("810"))
                                 isConnected = False
                                 Return
                             End If
                             DownloadApplication()
-                            Status = My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
-                            If devFirmware = "9560" Or devFirmware = "9570" Then
-                                Status = True
-                            End If
+                            Status = devFirmware = "9560" OrElse devFirmware = "9570" OrElse My.Computer.Network.Ping(Generic.ultimoDeviceCollegato.Ip)
                             If Status = False Then
                                 MessageBox.Show(Generic.GetResource("810"))
                                 isConnected = False

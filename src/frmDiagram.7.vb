@@ -307,16 +307,18 @@ Partial Public Class frmDiagram
             For index As Integer = 0 To listPages.Count - 1
 
                 valArray = Compilatore.Trasf(numComp, 0)
+                Dim pagina As New List(Of Byte)
                 For i As Integer = 0 To Size - 1
-                    listaReturn.Add(valArray(i))
+                    pagina.Add(valArray(i))
                 Next
 
                 If shiftAllign = 0 Then
-                    listaReturn.Reverse()
+                    pagina.Reverse()
                 ElseIf shiftAllign = 2 Then
-                    listaReturn = Compilatore.TrasfSwap(ListValue).ToList
+                    pagina = Compilatore.TrasfSwap(pagina).ToList
                 End If
 
+                listaReturn.AddRange(pagina)
                 ListValue = listaReturn
                 numComp += listPages(index).ListComponent.Count
             Next

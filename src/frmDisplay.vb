@@ -175,8 +175,7 @@ Public Class frmDisplay
         ' it.
         component.ID = countComp + 1
         component.Reg = 26
-        ' The "[n] " prefix is four characters only while the ID has one digit. Mid(Typology, 5)
-        ' elsewhere strips it on that basis, e.g. "[3] %R26" gives "%R26".
+        ' Elsewhere the text after the "[n] " prefix is taken, e.g. "[3] %R26" gives "%R26".
         component.Typology = "[" + component.ID.ToString + "] " + "%R" + component.Reg.ToString
         component.TypeComp = "number"
         component.PosX = 0
@@ -599,13 +598,13 @@ Public Class frmDisplay
             ' throws if the bitmap is missing under My.Settings.Directory.
             Select Case RadDropDown_Format.SelectedValue.ToString()
                 Case "14"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(24, 24))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(24, 24))
                     PictureBox1.Size = New Size(24, 24)
                 Case "15"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(48, 48))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(48, 48))
                     PictureBox1.Size = New Size(48, 48)
                 Case "13"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(96, 96))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(96, 96))
                     PictureBox1.Size = New Size(96, 96)
             End Select
             PictureBox1.BackgroundImage = bmp
@@ -613,13 +612,13 @@ Public Class frmDisplay
             Dim bmp As Bitmap
             Select Case RadDropDown_Format.SelectedValue
                 Case "14"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_on.bmp"), New Size(24, 24))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_on.bmp"), New Size(24, 24))
                     PictureBox1.Size = New Size(24, 24)
                 Case "15"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_on.bmp"), New Size(48, 48))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_on.bmp"), New Size(48, 48))
                     PictureBox1.Size = New Size(48, 48)
                 Case "13"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_on.bmp"), New Size(96, 96))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_on.bmp"), New Size(96, 96))
                     PictureBox1.Size = New Size(96, 96)
             End Select
             PictureBox1.BackgroundImage = bmp
@@ -631,13 +630,13 @@ Public Class frmDisplay
             Dim bmp As Bitmap
             Select Case RadDropDown_Format.SelectedValue
                 Case "14"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(24, 24))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(24, 24))
                     PictureBox2.Size = New Size(24, 24)
                 Case "15"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(48, 48))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(48, 48))
                     PictureBox2.Size = New Size(48, 48)
                 Case "13"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(96, 96))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(96, 96))
                     PictureBox2.Size = New Size(96, 96)
             End Select
             PictureBox2.BackgroundImage = bmp
@@ -645,13 +644,13 @@ Public Class frmDisplay
             Dim bmp As Bitmap
             Select Case RadDropDown_Format.SelectedValue.ToString()
                 Case "14"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_on.bmp"), New Size(24, 24))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_on.bmp"), New Size(24, 24))
                     PictureBox2.Size = New Size(24, 24)
                 Case "15"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_on.bmp"), New Size(48, 48))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_on.bmp"), New Size(48, 48))
                     PictureBox2.Size = New Size(48, 48)
                 Case "13"
-                    bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_on.bmp"), New Size(96, 96))
+                    bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_on.bmp"), New Size(96, 96))
                     PictureBox2.Size = New Size(96, 96)
             End Select
             PictureBox2.BackgroundImage = bmp
@@ -1012,7 +1011,7 @@ Public Class frmDisplay
             ' non-null and later Count checks keep working.
             If listComponents.Count > 1 Then
                 Dim indexComp As Integer = ListBox_Objects.SelectedIndex
-                Select Case Mid(listComponents(indexComp).Typology, 5)
+                Select Case Mid(listComponents(indexComp).Typology, InStr(listComponents(indexComp).Typology, "] ") + 2)
                     Case "PBar"
                         PictureBox3.Controls.Remove(PictureBox3.Controls("Draw" + listComponents(indexComp).ID.ToString))
                     Case "Pic"
@@ -1046,7 +1045,7 @@ Public Class frmDisplay
         For Each item As DisplayComponent In listPages(ListBox_Pages.SelectedIndex).ListComponent
             item.ID = nextId
             ' Example: after removing ID 2, "[3] Rect" becomes "[2] Rect".
-            item.Typology = "[" + item.ID.ToString + "] " + Mid(item.Typology, 5)
+            item.Typology = "[" + item.ID.ToString + "] " + Mid(item.Typology, InStr(item.Typology, "] ") + 2)
             nextId += 1
         Next
     End Sub
@@ -1166,8 +1165,8 @@ Public Class frmDisplay
             comp2 = currentPage.ListComponent(indexComp - 1)
             comp1.ID = comp1.ID - 1
             comp2.ID = comp2.ID + 1
-            comp1.Typology = "[" + comp1.ID.ToString + "] " + Mid(comp1.Typology, 5)
-            comp2.Typology = "[" + comp2.ID.ToString + "] " + Mid(comp2.Typology, 5)
+            comp1.Typology = "[" + comp1.ID.ToString + "] " + Mid(comp1.Typology, InStr(comp1.Typology, "] ") + 2)
+            comp2.Typology = "[" + comp2.ID.ToString + "] " + Mid(comp2.Typology, InStr(comp2.Typology, "] ") + 2)
             ' Writing back at ID − 1 places each component at its swapped index, which holds only
             ' while ID equals index + 1.
             currentPage.ListComponent(comp1.ID - 1) = comp1
@@ -1197,8 +1196,8 @@ Public Class frmDisplay
                 comp2 = currentPage.ListComponent(indexComp + 1)
                 comp1.ID = comp1.ID + 1
                 comp2.ID = comp2.ID - 1
-                comp1.Typology = "[" + comp1.ID.ToString + "] " + Mid(comp1.Typology, 5)
-                comp2.Typology = "[" + comp2.ID.ToString + "] " + Mid(comp2.Typology, 5)
+                comp1.Typology = "[" + comp1.ID.ToString + "] " + Mid(comp1.Typology, InStr(comp1.Typology, "] ") + 2)
+                comp2.Typology = "[" + comp2.ID.ToString + "] " + Mid(comp2.Typology, InStr(comp2.Typology, "] ") + 2)
                 currentPage.ListComponent.Item(comp1.ID - 1) = comp1
                 currentPage.ListComponent.Item(comp2.ID - 1) = comp2
                 updateComponents()
@@ -1221,13 +1220,13 @@ Public Class frmDisplay
         ' key.
         Select Case RadDropDown_Format.Text
             Case "Small"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_on.bmp"), New Size(24, 24))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_on.bmp"), New Size(24, 24))
                 PictureBox1.Size = New Size(24, 24)
             Case "Medium"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_on.bmp"), New Size(48, 48))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_on.bmp"), New Size(48, 48))
                 PictureBox1.Size = New Size(48, 48)
             Case "Large"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_on.bmp"), New Size(96, 96))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_on.bmp"), New Size(96, 96))
                 PictureBox1.Size = New Size(96, 96)
 
         End Select
@@ -1245,13 +1244,13 @@ Public Class frmDisplay
         Dim bmp As Bitmap
         Select Case RadDropDown_Format.Text
             Case "Small"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(24, 24))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(24, 24))
                 PictureBox1.Size = New Size(24, 24)
             Case "Medium"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(48, 48))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(48, 48))
                 PictureBox1.Size = New Size(48, 48)
             Case "Large"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(96, 96))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(96, 96))
                 PictureBox1.Size = New Size(96, 96)
         End Select
         PictureBox1.BackgroundImage = bmp
@@ -1268,13 +1267,13 @@ Public Class frmDisplay
         Dim bmp As Bitmap
         Select Case RadDropDown_Format.Text
             Case "Small"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_on.bmp"), New Size(24, 24))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_on.bmp"), New Size(24, 24))
                 PictureBox2.Size = New Size(24, 24)
             Case "Medium"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_on.bmp"), New Size(48, 48))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_on.bmp"), New Size(48, 48))
                 PictureBox2.Size = New Size(48, 48)
             Case "Large"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_on.bmp"), New Size(96, 96))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_on.bmp"), New Size(96, 96))
                 PictureBox2.Size = New Size(96, 96)
         End Select
         PictureBox2.BackgroundImage = bmp
@@ -1291,13 +1290,13 @@ Public Class frmDisplay
         Dim bmp As Bitmap
         Select Case RadDropDown_Format.Text
             Case "Small"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(24, 24))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(24, 24))
                 PictureBox2.Size = New Size(24, 24)
             Case "Medium"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(48, 48))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(48, 48))
                 PictureBox2.Size = New Size(48, 48)
             Case "Large"
-                bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(96, 96))
+                bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(96, 96))
                 PictureBox2.Size = New Size(96, 96)
         End Select
         PictureBox2.BackgroundImage = bmp
@@ -1326,7 +1325,7 @@ Public Class frmDisplay
     ''' <param name="component"></param>
     ''' <remarks></remarks>
     Private Sub modifyDrawnObject(ByVal component As DisplayComponent)
-        Select Case Mid(component.Typology, 5)
+        Select Case Mid(component.Typology, InStr(component.Typology, "] ") + 2)
             Case "Pic"
                 Dim drawnObj As PictureBox
                 ' Existing preview controls are reused by name, so the Click handler is attached
@@ -1344,13 +1343,13 @@ Public Class frmDisplay
                         ' The lamp bitmap is one display pixel smaller than its box and is
                         ' centred. For example, the small lamp is a 24×24 image in a 27×27 box at
                         ' scale 3.
-                        bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(8 * scalaX, 8 * scalaY))
+                        bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_S_off.bmp"), New Size(8 * scalaX, 8 * scalaY))
                         drawnObj.Size = New Size(9 * scalaX, 9 * scalaY)
                     Case Is = 15
-                        bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(16 * scalaX, 16 * scalaY))
+                        bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_M_off.bmp"), New Size(16 * scalaX, 16 * scalaY))
                         drawnObj.Size = New Size(17 * scalaX, 17 * scalaY)
                     Case Is = 13
-                        bmp = New Bitmap(Image.FromFile(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(32 * scalaX, 32 * scalaY))
+                        bmp = New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\Lamp_L_off.bmp"), New Size(32 * scalaX, 32 * scalaY))
                         drawnObj.Size = New Size(33 * scalaX, 33 * scalaY)
                 End Select
                 drawnObj.BackgroundImage = bmp
@@ -1373,7 +1372,7 @@ Public Class frmDisplay
                 If component.Orizz = 1 Then
                     ' Horizontal bars run their length along X, so length 32 and width 8 give
                     ' 96×24 pixels. Vertical bars swap these to 24×96.
-                    Dim bmp As New Bitmap(System.Drawing.Image.FromFile(My.Settings.Directory + "\immagini\display\bar_oriz.bmp"), New System.Drawing.Size(lenght * scalaX, width * scalaY))
+                    Dim bmp As New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\bar_oriz.bmp"), New System.Drawing.Size(lenght * scalaX, width * scalaY))
                     drawnObj.BackgroundImage = bmp
                     drawnObj.Size = New Size(lenght * scalaX, width * scalaY)
                     drawnObj.Location = New Point(component.PosX * scalaX, component.PosY * scalaY)
@@ -1382,7 +1381,7 @@ Public Class frmDisplay
                     drawnObj.Visible = True
                     drawnObj.BringToFront()
                 Else
-                    Dim bmp As New Bitmap(System.Drawing.Image.FromFile(My.Settings.Directory + "\immagini\display\bar_vert.bmp"), New System.Drawing.Size(width * scalaY, lenght * scalaX))
+                    Dim bmp As New Bitmap(LoadImage(My.Settings.Directory + "\immagini\display\bar_vert.bmp"), New System.Drawing.Size(width * scalaY, lenght * scalaX))
                     drawnObj.BackgroundImage = bmp
                     drawnObj.Size = New Size(width * scalaY, lenght * scalaX)
                     drawnObj.Location = New Point(component.PosX * scalaX, component.PosY * scalaY)
@@ -1414,7 +1413,7 @@ Public Class frmDisplay
                 End If
                 ' The text shown is the Typology after the "[n] " prefix, plus a trailing space,
                 ' e.g. "%R26 " for a new number.
-                Dim textTyp As String = Mid(component.Typology, 5).ToString + " "
+                Dim textTyp As String = Mid(component.Typology, InStr(component.Typology, "] ") + 2).ToString + " "
                 ' Format keys map to font size: 1 and 4 give 8, 2 and 5 give 16, 0 and 3 give 32.
                 ' Any other key leaves the control without an image.
                 Select Case component.Format.ToString

@@ -136,7 +136,7 @@ Partial Public Class frmMain
             If fileName.ToString.Contains("DefaultDati-") Then
                 Dim xmldoc As New Xml.XmlDocument
                 xmldoc.XmlResolver = Nothing
-                Dim percorso As String = My.Settings.DirectoryXml & fileName.ToString
+                Dim percorso As String = My.Settings.DirectoryXml & fileName.Name
                 xmldoc.Load(percorso)
                 ' Only azioni elements directly under the root dati are read.
                 Dim datiNode As Xml.XmlNodeList = xmldoc.SelectNodes("dati/azioni")

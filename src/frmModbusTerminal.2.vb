@@ -311,7 +311,7 @@ Partial Public Class frmModbusTerminal
             End If
 
             For Each i As Byte In MB_byte
-                textFooter += DecToHex(i) + " "
+                textFooter += Compilatore.DecToHex(i) + " "
             Next
 
             TextBox_Footer.Invoke(New MethodInvoker(AddressOf InvokeTextFooter))
@@ -339,19 +339,19 @@ Partial Public Class frmModbusTerminal
         ' The serial port is opened on the first send, on the first port name found, at 9600 8N1,
         ' and then left open. With no ports present, GetPortNames()(0) throws.
         If ConnectionType = Miralor.Device.ConnectionType.Seriale Then
-            If SerialPort Is Nothing Then
+            If Generic.SerialPort Is Nothing Then
 
-                SerialPort = New System.IO.Ports.SerialPort()
-                SerialPort.PortName = System.IO.Ports.SerialPort.GetPortNames()(0)
-                SerialPort.BaudRate = 9600
-                SerialPort.Handshake = Handshake.None
-                SerialPort.Parity = Parity.None
-                SerialPort.DataBits = 8
-                SerialPort.StopBits = StopBits.One
-                SerialPort.Encoding = System.Text.Encoding.GetEncoding(28591)
-                SerialPort.ReadTimeout = 2000
-                SerialPort.WriteTimeout = 2000
-                SerialPort.Open()
+                Generic.SerialPort = New System.IO.Ports.SerialPort()
+                Generic.SerialPort.PortName = System.IO.Ports.SerialPort.GetPortNames()(0)
+                Generic.SerialPort.BaudRate = 9600
+                Generic.SerialPort.Handshake = Handshake.None
+                Generic.SerialPort.Parity = Parity.None
+                Generic.SerialPort.DataBits = 8
+                Generic.SerialPort.StopBits = StopBits.One
+                Generic.SerialPort.Encoding = System.Text.Encoding.GetEncoding(28591)
+                Generic.SerialPort.ReadTimeout = 2000
+                Generic.SerialPort.WriteTimeout = 2000
+                Generic.SerialPort.Open()
 
             End If
 
@@ -383,7 +383,7 @@ Partial Public Class frmModbusTerminal
         ElseIf ConnectionType = Miralor.Device.ConnectionType.SocketTcp Then
 
             ' Without a TCP client nothing is sent, and runSend leaves the footer empty.
-            If TcpClient Is Nothing OrElse TcpClient.Client Is Nothing Then
+            If Generic.TcpClient Is Nothing OrElse Generic.TcpClient.Client Is Nothing Then
                 Return Nothing
             End If
 
@@ -410,10 +410,10 @@ Partial Public Class frmModbusTerminal
             Dim _buffer(150) As Byte
             ' Discards any stale bytes first, so that the read after the send sees only this
             ' reply.
-            While (TcpClient.GetStream.DataAvailable)
+            While (Generic.TcpClient.GetStream.DataAvailable)
 
                 ' c'e' qualcosa nel buffer di receive
-                Dim _num As Integer = TcpClient.GetStream.Read(_buffer, 0, _buffer.Length)
+                Dim _num As Integer = Generic.TcpClient.GetStream.Read(_buffer, 0, _buffer.Length)
 
             End While
 
@@ -422,8 +422,8 @@ Partial Public Class frmModbusTerminal
             Dim response As List(Of Byte) = New List(Of Byte)
 
             ' provo updating TcpClient.Connection
-            Dim poll = TcpClient.Client.Poll(1000, SelectMode.SelectRead)
-            Dim available = (TcpClient.Client.Available = 0)
+            Dim poll = Generic.TcpClient.Client.Poll(1000, SelectMode.SelectRead)
+            Dim available = (Generic.TcpClient.Client.Available = 0)
             ' Poll reporting readable with nothing available means the peer has closed. In that
             ' case the link is rebuilt from the IP, Port, Timeout and Address entries in
             ' controller.xml.
@@ -438,10 +438,10 @@ Partial Public Class frmModbusTerminal
 
             End If
 
-            TcpClient.ReceiveTimeout = timeoutSocket
+            Generic.TcpClient.ReceiveTimeout = timeoutSocket
             Dim nwStream As NetworkStream
             Try
-                nwStream = TcpClient.GetStream()
+                nwStream = Generic.TcpClient.GetStream()
             Catch ex As Exception
                 MessageBox.Show(GetResource("832"))
                 Return Nothing 'esci

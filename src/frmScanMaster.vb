@@ -66,7 +66,7 @@ Public Class frmScanMaster
         txt_result.AppendText(GetResource("873") + vbCrLf)
         '----------------------------------------------------------------------------------
 
-        For HH As Byte = first_add To last_add
+        For HH As Integer = first_add To last_add
 
             ' This address is counted as found without sending any request.
             If HH = Tabella_caratteri.ind_dev Then ' Controllo il Master
@@ -128,22 +128,22 @@ Public Class frmScanMaster
         If ConnectionType = Device.ConnectionType.Seriale Then
 
             'Configure serial port
-            If SerialPort Is Nothing Then
+            If Generic.SerialPort Is Nothing Then
                 ' The port is created and opened once, then reused for later addresses and scans.
                 ' GetPortNames()(0) throws if the machine has no serial port.
-                SerialPort = New SerialPort
-                SerialPort.PortName = System.IO.Ports.SerialPort.GetPortNames()(0)
-                SerialPort.BaudRate = 9600
-                SerialPort.Handshake = Handshake.None
-                SerialPort.Parity = Parity.None
-                SerialPort.DataBits = 8
-                SerialPort.StopBits = StopBits.One
+                Generic.SerialPort = New SerialPort
+                Generic.SerialPort.PortName = System.IO.Ports.SerialPort.GetPortNames()(0)
+                Generic.SerialPort.BaudRate = 9600
+                Generic.SerialPort.Handshake = Handshake.None
+                Generic.SerialPort.Parity = Parity.None
+                Generic.SerialPort.DataBits = 8
+                Generic.SerialPort.StopBits = StopBits.One
                 ' Code page 28591 maps bytes 0..255 one-to-one to characters.
-                SerialPort.Encoding = System.Text.Encoding.GetEncoding(28591)
-                SerialPort.ReadTimeout = 2000
-                SerialPort.WriteTimeout = 2000
+                Generic.SerialPort.Encoding = System.Text.Encoding.GetEncoding(28591)
+                Generic.SerialPort.ReadTimeout = 2000
+                Generic.SerialPort.WriteTimeout = 2000
                 '-----------------------------
-                SerialPort.Open()
+                Generic.SerialPort.Open()
                 '-----------------------------
             End If
 
@@ -172,7 +172,7 @@ Public Class frmScanMaster
             End If
             '----------------------------------------
 
-        ElseIf ConnectionType = Device.ConnectionType.Tcp Then
+        ElseIf ConnectionType = Device.ConnectionType.SocketTcp Then
 
             ' Without a connected client, every address counts as not found.
             If Generic.TcpClient Is Nothing OrElse Generic.TcpClient.Client Is Nothing Then

@@ -169,7 +169,7 @@ Public Class frmScheduler
         myitem.Tag = 138
         myitem.ImageKey = 138
         Dim myImg As System.Drawing.Image
-        myImg = System.Drawing.Image.FromFile(My.Settings.Directory & "Images\icons\Csvicon.png")
+        myImg = LoadImage(My.Settings.Directory & "Images\icons\Csvicon.png")
         imglist.Images.Add(138, myImg)
         RadListView1.Items.Add(myitem)
 
@@ -177,7 +177,7 @@ Public Class frmScheduler
         myitem.Text = "CSV Header"
         myitem.Tag = 144
         myitem.ImageKey = 144
-        myImg = System.Drawing.Image.FromFile(My.Settings.Directory & "Images\icons\Csvicon.png")
+        myImg = LoadImage(My.Settings.Directory & "Images\icons\Csvicon.png")
         imglist.Images.Add(144, myImg)
         RadListView1.Items.Add(myitem)
 
@@ -185,7 +185,7 @@ Public Class frmScheduler
         myitem.Text = "EMail"
         myitem.Tag = 143
         myitem.ImageKey = 143
-        myImg = System.Drawing.Image.FromFile(My.Settings.Directory & "Images\icons\email_go.png")
+        myImg = LoadImage(My.Settings.Directory & "Images\icons\email_go.png")
         imglist.Images.Add(143, myImg)
         RadListView1.Items.Add(myitem)
 
@@ -193,7 +193,7 @@ Public Class frmScheduler
         myitem.Text = GetResource("496")
         myitem.Tag = 145
         myitem.ImageKey = 145
-        myImg = System.Drawing.Image.FromFile(My.Settings.Directory & "Images\icons\date.png")
+        myImg = LoadImage(My.Settings.Directory & "Images\icons\date.png")
         imglist.Images.Add(145, myImg)
         RadListView1.Items.Add(myitem)
 
@@ -386,7 +386,7 @@ Public Class frmScheduler
         txtTitolo.Text = currentSched.Label
 
         ' Dates are parsed with the culture stored when the scheduler was saved. They are written
-        ' back to the object as parsed dates, so a later save stores them in the current format.
+        ' back to the object in the current format, and Cultura is set to match after the Select.
         Dim loadCultura As String = CultureInfo.CurrentCulture.ToString()
         Select Case currentSched.Cultura
             Case "en-US"
@@ -431,6 +431,7 @@ Public Class frmScheduler
                     End If
                 End If
         End Select
+        currentSched.Cultura = loadCultura
 
         ' If the start date is after the end date, the method stops here. The controls below then
         ' still show the values of the scheduler shown before.

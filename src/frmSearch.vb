@@ -566,6 +566,7 @@ Public Class frmSearch
             listabyte = New List(Of Byte)()
             listabyte = ReadRegister(checkId, 1, 2)
             IDControllerBytecode = Hex(listabyte(0)).ToString + Hex(listabyte(1)).ToString + Hex(listabyte(2)).ToString + Hex(listabyte(3)).ToString
+            If IDControllerBytecode = "9561" Then IDControllerBytecode = "9560"
             Dim listabyte2 As List(Of Byte)
             listabyte2 = New List(Of Byte)()
             listabyte2 = readEprom(checkId, 19, 1)
@@ -596,6 +597,9 @@ Public Class frmSearch
             End If
 
             ultimoDeviceCollegato = New Device(Device.ConnectionType.SocketTcp, NodoTreView.Nodes(3).Name.Split(" ")(2), nodeIp, "502", NodoTreView.Nodes(1).Name.Split(" ")(1), "", 0, 0, 0, 0, 0, NodoTreView.Name.Split(">")(1))
+        Else
+            MessageBox.Show(Me, connesso)
+            Exit Sub
         End If
         MsgBox(GetResource("548"), MsgBoxStyle.Information)
 
@@ -696,8 +700,9 @@ Public Class frmSearch
 
 
             ' The target is chosen by the MAC inside the frame, not by the destination address, so
-            ' the frame goes to the limited broadcast address on the discovery port 30718.
-            Dim stringa = "255.255.255.255"
+            ' the frame goes to the address in My.Settings.SetIpAddress (by default the limited
+            ' broadcast address) on the discovery port 30718.
+            Dim stringa = My.Settings.SetIpAddress
 
             Dim objsock As New UdpClient
             objsock.Connect(stringa, "30718")

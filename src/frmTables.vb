@@ -157,10 +157,9 @@ Public Class frmTables
                 TableList.ValueMember = "Key"
 
                 If nameTablesComponent <> "" Then
-                    ' FindString matches by prefix and returns the first hit.
-                    TableList.SetSelected(TableList.FindString(nameTablesComponent), True)
+                    TableList.SetSelected(TableList.FindStringExact(nameTablesComponent), True)
                 Else
-                    TableList.SetSelected(TableList.FindString(NewListTables.Last.Value), True)
+                    TableList.SetSelected(TableList.FindStringExact(NewListTables.Last.Value), True)
                 End If
             End If
         End If

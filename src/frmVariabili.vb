@@ -128,20 +128,20 @@ Public Class frmVariabili
                 ' Only an ID matched by exactly one node is taken from the file. A missing or
                 ' duplicated ID keeps the defaults set above.
                 If selectionList.Count = 1 Then
-                    newItem.Label = selectionList(0).SelectSingleNode("Label").InnerXml
-                    newItem.Type = selectionList(0).SelectSingleNode("Type").InnerXml
-                    newItem.RegisterType = CInt(selectionList(0).SelectSingleNode("RegisterType").InnerXml)
-                    newItem.Register = CInt(selectionList(0).SelectSingleNode("Register").InnerXml)
-                    newItem.Format = selectionList(0).SelectSingleNode("Format").InnerXml
-                    newItem.FormatType = selectionList(0).SelectSingleNode("FormatType").InnerXml
-                    newItem.FormatDigits = CInt(selectionList(0).SelectSingleNode("FormatDigits").InnerXml)
-                    newItem.FormatDecimal = CInt(selectionList(0).SelectSingleNode("FormatDecimal").InnerXml)
-                    newItem.FormatSigned = CBool(selectionList(0).SelectSingleNode("FormatSigned").InnerXml)
-                    newItem.CSVHeader = selectionList(0).SelectSingleNode("CSVHeader").InnerXml
-                    newItem.Altern = CBool(selectionList(0).SelectSingleNode("Altern").InnerXml)
-                    newItem.AlternstringID = CInt(selectionList(0).SelectSingleNode("AlternstringID").InnerXml)
-                    newItem.AlterntriggerReg = CInt(selectionList(0).SelectSingleNode("AlterntriggerReg").InnerXml)
-                    newItem.AlterntriggerMask = CInt(selectionList(0).SelectSingleNode("AlterntriggerMask").InnerXml)
+                    newItem.Label = selectionList(0).SelectSingleNode("Label").InnerText
+                    newItem.Type = selectionList(0).SelectSingleNode("Type").InnerText
+                    newItem.RegisterType = CInt(selectionList(0).SelectSingleNode("RegisterType").InnerText)
+                    newItem.Register = CInt(selectionList(0).SelectSingleNode("Register").InnerText)
+                    newItem.Format = selectionList(0).SelectSingleNode("Format").InnerText
+                    newItem.FormatType = selectionList(0).SelectSingleNode("FormatType").InnerText
+                    newItem.FormatDigits = CInt(selectionList(0).SelectSingleNode("FormatDigits").InnerText)
+                    newItem.FormatDecimal = CInt(selectionList(0).SelectSingleNode("FormatDecimal").InnerText)
+                    newItem.FormatSigned = CBool(selectionList(0).SelectSingleNode("FormatSigned").InnerText)
+                    newItem.CSVHeader = selectionList(0).SelectSingleNode("CSVHeader").InnerText
+                    newItem.Altern = CBool(selectionList(0).SelectSingleNode("Altern").InnerText)
+                    newItem.AlternstringID = CInt(selectionList(0).SelectSingleNode("AlternstringID").InnerText)
+                    newItem.AlterntriggerReg = CInt(selectionList(0).SelectSingleNode("AlterntriggerReg").InnerText)
+                    newItem.AlterntriggerMask = CInt(selectionList(0).SelectSingleNode("AlterntriggerMask").InnerText)
                 End If
                 listVariabili.Add(newItem)
             Next
@@ -180,7 +180,7 @@ Public Class frmVariabili
                 newItem.Text = ""
                 ' A missing or duplicated ID leaves the string empty.
                 If selectionList.Count = 1 Then
-                    newItem.Text = selectionList(0).SelectSingleNode("Text").InnerXml
+                    newItem.Text = selectionList(0).SelectSingleNode("Text").InnerText
                 End If
                 listVariabiliString.Add(newItem)
             Next
@@ -218,8 +218,8 @@ Public Class frmVariabili
                 newItem.Text = ""
                 ' A missing or duplicated ID leaves both Description and Text empty.
                 If selectionList.Count = 1 Then
-                    newItem.Description = selectionList(0).SelectSingleNode("Description").InnerXml
-                    newItem.Text = selectionList(0).SelectSingleNode("Text").InnerXml
+                    newItem.Description = selectionList(0).SelectSingleNode("Description").InnerText
+                    newItem.Text = selectionList(0).SelectSingleNode("Text").InnerText
                 End If
                 listVariabiliText.Add(newItem)
             Next

@@ -179,6 +179,7 @@ Public Class frmWatch
     Private Sub StartRead_btn_Click(sender As Object, e As EventArgs) Handles StartRead_btn.Click
         stopupdate = False
         threadUpdateWatch = New System.Threading.Thread(AddressOf updatecontinuoWatch)
+        threadUpdateWatch.IsBackground = True
         threadUpdateWatch.Start()
 
     End Sub
@@ -272,7 +273,7 @@ Public Class frmWatch
         Next
     End Sub
 
-    Private Sub WriteRegisters(indice As Integer, register As List(Of Byte))
+    Friend Sub WriteRegisters(indice As Integer, register As List(Of Byte))
         Dim str As String
 
         ' CStr gives the byte in decimal, and Hex later reads that text back as a number, so

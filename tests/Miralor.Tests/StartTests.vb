@@ -1,0 +1,42 @@
+''' <summary>The program's start (job 1 and 2) and the data files it reads.</summary>
+Public Class StartTests
+
+    <Fact>
+    Public Sub OfflineStartOpensTheEditorWithTheMainPage()
+        Ui.Run(Sub()
+                   TestEnv.FreshData()
+                   Dim main = Ui.StartOffline()
+                   Assert.True(main.Visible)
+                   Dim page = main.tabbeddiagramview_graph.CurrentPage
+                   Assert.Equal("main", page.Title)
+                   Dim texts = page.Nodes.OfType(Of MindFusion.Diagramming.ShapeNode)().Select(Function(n) n.Text).ToList()
+                   Assert.Contains("START", texts)
+                   Assert.Contains("END", texts)
+                   Assert.NotEmpty(main.ribbonbar_toolbar.CommandTabs)
+                   Assert.NotEmpty(main.radpageview_shapelist.Pages)
+                   Assert.NotEmpty(main.datagridview_register.Rows)
+                   Dim controller = XDocument.Load(Global.Miralor.My.MySettings.Default.DirectoryXml & "controller.xml")
+                   Assert.Equal("9BA8", controller.Root.Elements("Firmware").Last().@value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheStartDialogListsTheShippedModel()
+        Ui.Run(Sub()
+                   TestEnv.FreshData()
+                   Dim m As New frmMain()
+                   m.Show()
+                   Assert.Contains(m.ComboBox_DevXml.Items.Cast(Of Object)(), Function(i) i.ToString().EndsWith(" - 9BA8"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TextsComeInTheChosenLanguage()
+        TestEnv.FreshData()
+        Generic.language = "italian"
+        Assert.Equal("Dispositivo non connesso.", Generic.GetResource("810"))
+        Generic.language = "english"
+        Assert.Equal("Device not connected.", Generic.GetResource("810"))
+    End Sub
+
+End Class

@@ -318,6 +318,18 @@ Partial Public Class frmDiagram
 
 #Region "REGISTER VIEW"
 
+    ''' <summary>
+    ''' Shows in red the registers whose value changed at the last reading (column 4, IsChangedRegister).
+    ''' </summary>
+    Private Sub datagridview_register_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles datagridview_register.CellFormatting
+        Dim row As DataGridViewRow = datagridview_register.Rows(e.RowIndex)
+        If row.Cells(4).Value = True Then
+            row.DefaultCellStyle.ForeColor = Color.Red
+        Else
+            row.DefaultCellStyle.ForeColor = Color.Black
+        End If
+    End Sub
+
 
     ''' <summary>
     ''' bottone di aggiornamento della register view

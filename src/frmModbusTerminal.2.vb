@@ -266,9 +266,6 @@ Partial Public Class frmModbusTerminal
                 Dim c0 As Integer = CInt(TextBox_CNT.Text)
                 TX_byte.Add(CByte(c0))
                 lung_tx = CInt(TextBox_CNT.Text)
-                ' Index 5 is the byte just added from TextBox_CNT; it is then replaced by 7 +
-                ' lung_tx. For example, a count of 4 gives 11.
-                TX_byte(5) = CType((7 + lung_tx), Byte)
 
                 For j As Integer = 1 To lung_tx
                     ' Data bytes are read from controls named TextBox_Data7 onward. If no control
@@ -285,7 +282,6 @@ Partial Public Class frmModbusTerminal
                         Dim c0 As Integer = CInt(TextBox_CNT.Text)
                         TX_byte.Add(CByte(c0))
                         lung_tx = CInt(TextBox_CNT.Text)
-                        TX_byte(5) = CType((7 + lung_tx), Byte)
 
                         For j As Integer = 1 To lung_tx
                             TX_byte.Add(CType(TryCast(Me.Controls.Find("TextBox_Data" + (j + 6).ToString, True)(0), TextBox).Text, Byte))

@@ -18,6 +18,7 @@ Module Program
     Private eeprom(&H7FFF) As Byte
     Private mac As Byte() = {&H0, &H11, &H22, &H33, &H44, &H55}
     Private memLock As New Object
+    Private Const ImageBase As Integer = &H200
     Private udpMain As Socket
 
     Sub Main(args As String())
@@ -162,21 +163,20 @@ Module Program
                 Return pdu.Take(5).ToArray()
 
             Case 15
-                ' The data is taken from byte 6 on; the byte count field is not relied on (the
-                ' program's Modbus terminal puts 7 + count there).
+                ' The byte count (byte 5) must match the coils and the data sent: exception 3.
                 Dim start As Integer = Word(pdu, 1), n As Integer = Word(pdu, 3)
+                If pdu(5) <> (n + 7) \ 8 Or pdu.Length <> 6 + pdu(5) Then Return Fault(f, 3)
                 If start + n > coils.Length Then Return Fault(f, 2)
                 For i As Integer = 0 To n - 1
-                    If 6 + i \ 8 >= pdu.Length Then Exit For
                     coils(start + i) = ((pdu(6 + i \ 8) >> (i Mod 8)) And 1) = 1
                 Next
                 Return pdu.Take(5).ToArray()
 
             Case 16
                 Dim start As Integer = Word(pdu, 1), n As Integer = Word(pdu, 3)
+                If pdu(5) <> 2 * n Or pdu.Length <> 6 + pdu(5) Then Return Fault(f, 3)
                 If start + n > regs.Length Then Return Fault(f, 2)
                 For i As Integer = 0 To n - 1
-                    If 7 + 2 * i >= pdu.Length Then Exit For
                     SetRegister(start + i, Word(pdu, 6 + 2 * i))
                 Next
                 Return pdu.Take(5).ToArray()
@@ -203,12 +203,33 @@ Module Program
     End Function
 
     Private Sub SetRegister(addr As Integer, value As Integer)
+        Dim before As Integer = regs(addr)
         regs(addr) = value
         If addr = 0 Then
             ' Register 0 is the run state the program writes: 00 5A Run, 00 65 Stop, 00 66
-            ' Halt. The stand-in only keeps the value.
-            ' RUN TO BREAKPOINT: handle the "run to breakpoint" command here (defined by another
-            ' issue).
+            ' Halt, 00 5B run to breakpoint. Register 3 is the current command: the stand-in runs
+            ' nothing, it only moves register 3 over the downloaded image (EEPROM from 0x200:
+            ' command count, then 12-byte records with the next command in bytes 0-1 and the
+            ' break flag in byte 11).
+            Dim count As Integer = eeprom(ImageBase) + eeprom(ImageBase + 1) * 256
+            Select Case value
+                Case &H65
+                    regs(3) = 0
+                Case &H66
+                    If before = &H66 OrElse before = &H5D Then
+                        Dim rec As Integer = ImageBase + 4 + 12 * regs(3)
+                        regs(3) = If(regs(3) < count, eeprom(rec) + eeprom(rec + 1) * 256, 0)
+                    End If
+                Case &H5B
+                    regs(0) = &H5A
+                    For i As Integer = 0 To count - 1
+                        If eeprom(ImageBase + 4 + 12 * i + 11) = 1 Then
+                            regs(3) = i
+                            regs(0) = &H5D
+                            Exit For
+                        End If
+                    Next
+            End Select
         End If
     End Sub
 

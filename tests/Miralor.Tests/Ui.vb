@@ -9,12 +9,15 @@ Imports System.Windows.Forms
 Public Module Ui
 
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The button message boxes are closed with (OK unless a test sets it).</summary>
+    Public MessageAnswer As DialogResult = DialogResult.OK
 
     Public Sub Run(body As Action)
         Dim err As Exception = Nothing
         Dim t As New Thread(Sub()
                                 Try
                                     Messages.Clear()
+                                    MessageAnswer = DialogResult.OK
                                     Dim boxes As New System.Windows.Forms.Timer With {.Interval = 30}
                                     AddHandler boxes.Tick, AddressOf CloseMessageBoxes
                                     boxes.Start()
@@ -37,7 +40,7 @@ Public Module Ui
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Messages.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & MessageText(f))
-                f.DialogResult = DialogResult.OK
+                f.DialogResult = MessageAnswer
                 f.Close()
             End If
         Next

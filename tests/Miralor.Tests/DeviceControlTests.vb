@@ -1,0 +1,48 @@
+''' <summary>Run, Stop and Halt/Step from the ribbon against the device stand-in (job 15).</summary>
+<Collection("device")>
+Public Class DeviceControlTests
+
+    Private ReadOnly device As DeviceFixture
+
+    Public Sub New(device As DeviceFixture)
+        Me.device = device
+    End Sub
+
+    Private Function StartConnected() As frmDiagram
+        TestEnv.FreshData()
+        Dim main = Ui.StartOffline()
+        Assert.Equal("Connected", Generic.Connect(Miralor.Device.ConnectionType.SocketTcp, "127.0.0.1", device.Port.ToString(), "2000", "", "", "1"))
+        Generic.XMLController("127.0.0.1", device.Port.ToString(), "2000", 1, "9BA8", "TCP")
+        Return main
+    End Function
+
+    Private Sub Ribbon(main As frmDiagram, command As String)
+        main.ClickMenu(New Button With {.Tag = command}, EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub RunStopAndStepSetTheDeviceState()
+        Ui.Run(Sub()
+                   Dim main = StartConnected()
+                   Ribbon(main, "Run")
+                   Assert.Equal(New Byte() {0, &H5A}, Generic.ReadRegister("1", 0, 1).ToArray())
+                   Ribbon(main, "Stop")
+                   Assert.Equal(New Byte() {0, &H65}, Generic.ReadRegister("1", 0, 1).ToArray())
+                   Ribbon(main, "Halt/Step")
+                   Assert.Equal(New Byte() {0, &H66}, Generic.ReadRegister("1", 0, 1).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CommandsWithoutAConnectionAreRefused()
+        Ui.Run(Sub()
+                   TestEnv.FreshData()
+                   Dim main = Ui.StartOffline()
+                   Generic.isConnected = False
+                   Ribbon(main, "Run")
+                   Ui.Pump(300)
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains(Generic.GetResource("810")))
+               End Sub)
+    End Sub
+
+End Class

@@ -25,7 +25,7 @@ Partial Class frmData
         Me.components = New System.ComponentModel.Container()
         Me.Button_Ok = New System.Windows.Forms.Button()
         Me.cpLegenda = New Telerik.WinControls.UI.RadCollapsiblePanel()
-        Me.wbLegenda = New System.Windows.Forms.WebBrowser()
+        Me.wbLegenda = New LegendBrowser()
         Me.SuspendLayout()
         '
         'Button_Ok
@@ -71,4 +71,13 @@ Partial Class frmData
     Friend WithEvents Button_Ok As System.Windows.Forms.Button
     Friend WithEvents cpLegenda As Telerik.WinControls.UI.RadCollapsiblePanel
     Friend WithEvents wbLegenda As System.Windows.Forms.WebBrowser
+
+    ' Mono's WebBrowser has no web engine and throws from Refresh, which LoadDefault calls and
+    ' Mono calls whenever a modal dialog disables the form; there the legend skips it.
+    Private Class LegendBrowser
+        Inherits System.Windows.Forms.WebBrowser
+        Public Overrides Sub Refresh()
+            If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.Refresh()
+        End Sub
+    End Class
 End Class

@@ -1671,12 +1671,13 @@ Public Class frmDisplay
                 formatDictionary.Add(13, "Large")
         End Select
         'format
-        RadDropDown_Format.DataSource = New BindingSource(formatDictionary, Nothing)
+        ' Bound as lists: under Mono a BindingSource over an empty dictionary throws.
+        RadDropDown_Format.DataSource = New BindingSource(formatDictionary.ToList(), Nothing)
         RadDropDown_Format.DisplayMember = "Value"
         RadDropDown_Format.ValueMember = "Key"
         RadDropDown_Format.SelectedIndex = 0
         'type
-        RadDropDown_Type.DataSource = New BindingSource(typeDictionary, Nothing)
+        RadDropDown_Type.DataSource = New BindingSource(typeDictionary.ToList(), Nothing)
         RadDropDown_Type.DisplayMember = "Value"
         RadDropDown_Type.ValueMember = "Key"
         RadDropDown_Type.SelectedIndex = 0

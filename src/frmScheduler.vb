@@ -108,10 +108,11 @@ Public Class frmScheduler
             ' gives "*007". Two text variables with the same ID would make Add throw.
             stringhe.Add("*" & v.ID.ToString("000"), "*" & v.ID.ToString("000"))
         Next
-        txtFormatHeader.DataSource = New BindingSource(stringhe, Nothing)
+        ' Bound as a list: under Mono a BindingSource over an empty dictionary throws.
+        txtFormatHeader.DataSource = New BindingSource(stringhe.ToList(), Nothing)
         txtFormatHeader.DisplayMember = "Value"
         txtFormatHeader.ValueMember = "Key"
-        txtFormatRecord.DataSource = New BindingSource(stringhe, Nothing)
+        txtFormatRecord.DataSource = New BindingSource(stringhe.ToList(), Nothing)
         txtFormatRecord.DisplayMember = "Value"
         txtFormatRecord.ValueMember = "Key"
 

@@ -88,6 +88,16 @@ Namespace Telerik.WinControls.UI
 
         Public Shadows ReadOnly Property Items As RadListDataItemCollection
 
+        ' An index past the items (e.g. 0 on an empty list) selects nothing instead of throwing.
+        Public Overrides Property SelectedIndex As Integer
+            Get
+                Return MyBase.SelectedIndex
+            End Get
+            Set(value As Integer)
+                If value < MyBase.Items.Count Then MyBase.SelectedIndex = value
+            End Set
+        End Property
+
         Public Property AllowShowFocusCues As Boolean = True
 
         Protected Overrides ReadOnly Property ShowFocusCues As Boolean

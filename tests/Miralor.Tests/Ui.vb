@@ -55,7 +55,7 @@ Public Module Ui
     Public Sub WhenShown(Of T As Form)(act As Action(Of T))
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 30}
         AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
                                    If f IsNot Nothing AndAlso f.Visible Then
                                        timer.Stop()
                                        act(f)

@@ -45,4 +45,29 @@ Public Class DeviceControlTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DebugReleaseDisconnectAndReconnectFromTheRibbon()
+        Ui.Run(Sub()
+                   TestEnv.FreshData()
+                   Dim main = Ui.StartOffline()
+                   Ui.WhenShown(Of frmSearch)(Sub(s)
+                                                  s.txt_IP.Text = "127.0.0.1"
+                                                  s.txt_port.Text = device.Port.ToString()
+                                                  s.radbutton_ok.PerformClick()
+                                              End Sub)
+                   Ribbon(main, "Search")
+                   Assert.True(Generic.isConnected)
+                   Ribbon(main, "Debug")
+                   Assert.Equal(CByte(&H56), Generic.readEprom("1", 19, 1)(0))
+                   Ribbon(main, "Disconnect")
+                   Assert.False(Generic.isConnected)
+                   Assert.Equal("Disconnected", main.statusbar_general.Items(1).Text)
+                   Ribbon(main, "Connect")
+                   Assert.True(Generic.isConnected)
+                   Assert.Equal("Debug", main.statusbar_general.Items(2).Text)
+                   Ribbon(main, "Release")
+                   Assert.Equal(CByte(&H55), Generic.readEprom("1", 19, 1)(0))
+               End Sub)
+    End Sub
+
 End Class

@@ -39,4 +39,28 @@ Public Class StartTests
         Assert.Equal("Device not connected.", Generic.GetResource("810"))
     End Sub
 
+    <Fact>
+    Public Sub PrintShowsThePreviewAndAboutTheVersion()
+        Ui.Run(Sub()
+                   TestEnv.FreshData()
+                   Dim main = Ui.StartOffline()
+                   Dim preview As String = Nothing
+                   Dim timer As New Timer With {.Interval = 30}
+                   AddHandler timer.Tick, Sub()
+                                              Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
+                                              If f IsNot Nothing Then
+                                                  timer.Stop()
+                                                  preview = f.Text
+                                                  f.Close()
+                                              End If
+                                          End Sub
+                   timer.Start()
+                   main.ClickMenu(New Button With {.Tag = "Print"}, EventArgs.Empty)
+                   Assert.Contains("preview", preview, StringComparison.OrdinalIgnoreCase)
+                   main.ClickMenu(New Button With {.Tag = "About"}, EventArgs.Empty)
+                   Dim about = Application.OpenForms.OfType(Of frmAbout)().Single()
+                   Assert.Equal("Vers. " & GetType(frmAbout).Assembly.GetName().Version.ToString(), about.RadLabel2.Text)
+               End Sub)
+    End Sub
+
 End Class

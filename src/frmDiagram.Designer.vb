@@ -118,7 +118,6 @@ Partial Public Class frmDiagram
         Me.RefreshButton.Name = "RefreshButton"
         Me.RefreshButton.Size = New System.Drawing.Size(75, 24)
         Me.RefreshButton.Text = "Refresh"
-        Me.WatchButton.Enabled = False
         Me.WatchButton.Location = New System.Drawing.Point(81, 3)
         Me.WatchButton.Name = "WatchButton"
         Me.WatchButton.Size = New System.Drawing.Size(75, 24)

@@ -70,4 +70,23 @@ Public Class DeviceControlTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheWatchWindowReadsItsRegistersAndKeepsThemInWatchXml()
+        Ui.Run(Sub()
+                   Dim main = StartConnected()
+                   Generic.WriteRegister("1", 12, 4321)
+                   main.WatchButton.PerformClick()
+                   Dim watch = Application.OpenForms.OfType(Of frmWatch)().Single()
+                   watch.ComboBox_SelectReg.SelectedIndex = 12
+                   watch.Button_AddReg.PerformClick()
+                   watch.StartRead_btn.PerformClick()
+                   Ui.Pump(1500)
+                   watch.stop_btn.PerformClick()
+                   Assert.Equal("4321", CStr(main.datagridview_register.Rows(12).Cells(1).Value))
+                   watch.Close()
+                   Dim saved = XDocument.Load(Global.Miralor.My.MySettings.Default.DirectoryXml & "Watch.xml")
+                   Assert.Equal("%R12", saved.Root.Elements().Single().Element("Address").Value)
+               End Sub)
+    End Sub
+
 End Class

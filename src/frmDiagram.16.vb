@@ -261,10 +261,7 @@ Partial Public Class frmDiagram
     ''' each block read back to check it. A failed block stops it with message 825 (False).
     ''' </summary>
     Private Function ScriviEprom(indirizzo As Integer, dati As Byte(), testo As String) As Boolean
-        Dim docDevice As New XmlDocument
-        docDevice.XmlResolver = Nothing
-        docDevice.Load(My.Settings.DirectoryXml & "controller.xml")
-        Dim address As String = CType(docDevice.SelectSingleNode("descendant::Address"), XmlElement).GetAttribute("value")
+        Dim address As String = IndirizzoController()
 
         For inizio As Integer = 0 To dati.Length - 1 Step BLOCCO_DOWNLOAD
             Dim blocco As Byte() = dati.Skip(inizio).Take(BLOCCO_DOWNLOAD).ToArray()

@@ -223,7 +223,7 @@ Public Class frmData
                                     'Join registri a runtime
                                     Dim dsRegGroup = (From regLine In Generic.RegLinesTable
                                                     Order By regLine.Registro
-                                                    Select regLine.Registro, regLine.TipoDato).Distinct()
+                                                    Select regLine.Registro, regLine.TipoDato).Distinct().ToList()
 
                                     ' With no recorded registers the combo is bound to nothing and
                                     ' stays empty.
@@ -462,7 +462,8 @@ Public Class frmData
         valoreControl = CType(Controls.Find(nomecontrol, True)(0), TextBox).Text
 
         Dim typeControl As String
-        typeControl = CType(Controls.Find(nomeControlType, True)(0), ComboBox).Text
+        ' frmSetMask names the types "uInt" and "uLong", the type combo "UInt" and "ULong".
+        typeControl = Replace(CType(Controls.Find(nomeControlType, True)(0), ComboBox).Text, "U", "u", 1, 1)
 
         Dim frmSetMask As frmSetMask = New frmSetMask(CType(Controls.Find(nomecontrol, True)(0), TextBox), typeControl)
         frmSetMask.ShowDialog()

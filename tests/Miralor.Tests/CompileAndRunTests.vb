@@ -15,15 +15,15 @@ Public Class CompileAndRunTests
     ' The image of the program of BuildProgram, worked out from DefaultDati-9BA8.xml: 5 commands,
     ' no schedulers; records of move, call, ifgoto, return, Delay (next, code, function pointer,
     ' function number, length, Dest/false link, Break); then the function bytes of move (K_Long 5
-    ' to UInt %R100), ifgoto (%R100 > K_Long 7) and Delay (3).
+    ' to UInt %R100, mask UInt 65535), ifgoto (%R100 > K_Long 7) and Delay (3).
     Private Shared ReadOnly Immagine As Byte() = {
         5, 0, 0, 0,
-        1, 0, 9, 64, 0, 1, 0, 8, 0, 0, 0, 0,
-        0, 0, 1, 72, 0, 2, 0, 0, 0, 2, 0, 0,
-        4, 0, 4, 72, 0, 3, 0, 11, 0, 0, 0, 1,
-        0, 0, 5, 83, 0, 4, 0, 0, 0, 0, 0, 0,
-        3, 0, 17, 83, 0, 5, 0, 1, 0, 0, 0, 0,
-        6, 5, 0, 0, 0, 0, 100, 0,
+        1, 0, 9, 64, 0, 1, 0, 13, 0, 0, 0, 0,
+        0, 0, 1, 77, 0, 2, 0, 0, 0, 2, 0, 0,
+        4, 0, 4, 77, 0, 3, 0, 11, 0, 0, 0, 1,
+        0, 0, 5, 88, 0, 4, 0, 0, 0, 0, 0, 0,
+        3, 0, 17, 88, 0, 5, 0, 1, 0, 0, 0, 0,
+        6, 5, 0, 0, 0, 0, 100, 0, 0, 255, 255, 0, 0,
         0, 100, 0, 0, 0, 2, 6, 7, 0, 0, 0,
         3}
 
@@ -95,7 +95,7 @@ Public Class CompileAndRunTests
     ''' false to END. Returns the blocks in compile order.
     ''' </summary>
     Private Function BuildProgram(main As frmDiagram) As ShapeNode()
-        Dim mossa = Blocco(main, "move", 11, "Source=5:6", "Dest=100:0")
+        Dim mossa = Blocco(main, "move", 11, "Source=5:6", "Dest=100:0", "Mask=65535:0")
         Dim chiamata = Blocco(main, "call", 12, "Dest=sub")
         Collega(main, Marcatore(main, "START"), mossa)
         Collega(main, mossa, chiamata)

@@ -45,7 +45,9 @@ Public Class DrawingTests
     ''' </summary>
     Private Shared Function Drop(main As frmDiagram, action As String, at As Point, Optional fill As Action(Of frmData) = Nothing) As ShapeNode
         Dim view = main.tabbeddiagramview_graph
-        Dim list = main.radpageview_shapelist.Pages.Select(Function(p) CType(p.Controls(0), ListView)).First(Function(l) l.Items.Cast(Of ListViewItem)().Any(Function(i) i.ImageKey = action))
+        Dim page = main.radpageview_shapelist.Pages.First(Function(p) CType(p.Controls(0), ListView).Items.Cast(Of ListViewItem)().Any(Function(i) i.ImageKey = action))
+        main.radpageview_shapelist.SelectedPage = page
+        Dim list = CType(page.Controls(0), ListView)
         Dim item = list.Items.Cast(Of ListViewItem)().First(Function(i) i.ImageKey = action)
         item.Selected = True
         Raise(list, "OnDragLeave", EventArgs.Empty)
@@ -156,6 +158,46 @@ Public Class DrawingTests
                    Assert.Equal("42", Saved(copy.Id, "Delay"))
                    Assert.Equal("42", Saved(block.Id, "Delay"))
                    Assert.NotNull(view.Diagram.FindNodeById("commentInfo" & copy.Id.ToString()))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASecondRegisterBlockListsTheRegistersTheFirstRecorded()
+        Ui.Run(Sub()
+                   Dim main = Start()
+                   Drop(main, "move", New Point(200, 150), Sub(f)
+                                                               f.Controls("Source_value").Text = "1234"
+                                                               CType(f.Controls("Source_type"), ComboBox).SelectedIndex = 6
+                                                               f.Controls("Dest_value").Text = "100"
+                                                           End Sub)
+                   Dim listed As String() = Nothing
+                   Drop(main, "Copy", New Point(200, 300), Sub(f)
+                                                               Dim c = CType(f.Controls("Dest_value"), ComboBox)
+                                                               listed = c.Items.Cast(Of Object)().Select(Function(i) c.GetItemText(i)).ToArray()
+                                                           End Sub)
+                   Assert.Equal({"100"}, listed)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheMaskButtonSetsTheBitsOfAMaskField()
+        Ui.Run(Sub()
+                   Dim main = Start()
+                   Dim panels As Boolean() = Nothing
+                   Dim block = Drop(main, "move", New Point(200, 150), Sub(f)
+                                                                           f.Controls("Source_value").Text = "1"
+                                                                           f.Controls("Dest_value").Text = "100"
+                                                                           f.Controls("Mask_value").Text = "5"
+                                                                           Ui.WhenShown(Of frmSetMask)(Sub(m)
+                                                                                                           panels = {m.Panel1.Enabled, m.Panel2.Enabled}
+                                                                                                           m.Button3.PerformClick()
+                                                                                                           m.cmdOk.PerformClick()
+                                                                                                       End Sub)
+                                                                           CType(f.Controls("Mask_btn"), Button).PerformClick()
+                                                                       End Sub)
+                   ' A UInt mask: bits 0-15 only.
+                   Assert.Equal({True, False}, panels)
+                   Assert.Equal("13", Saved(block.Id, "Mask"))
                End Sub)
     End Sub
 

@@ -23,6 +23,10 @@ Namespace MindFusion.Diagramming
             Return Nothing
         End Function
 
+        Friend Overrides Function State() As String
+            Return String.Join("|", Components.Select(Function(c) c.State()))
+        End Function
+
         Friend Overrides Sub Draw(ByVal g As Graphics)
             Dim state = g.Save()
             Dim clip = Bounds
@@ -97,6 +101,11 @@ Namespace MindFusion.Diagramming.Components
 
         Friend Overridable Sub DrawSelf(ByVal g As Graphics, ByVal r As RectangleF)
         End Sub
+
+        ''' <summary>The texts and images of the component and its children.</summary>
+        Friend Overridable Function State() As String
+            Return String.Join("|", Children.Select(Function(c) c.State()))
+        End Function
     End Class
 
     Public Class ShapeComponent
@@ -124,6 +133,10 @@ Namespace MindFusion.Diagramming.Components
 
         Public Property Image As Image
 
+        Friend Overrides Function State() As String
+            Return (Image IsNot Nothing).ToString()
+        End Function
+
         Friend Overrides Sub DrawSelf(ByVal g As Graphics, ByVal r As RectangleF)
             If Image Is Nothing Then Return
             g.DrawImage(Image, r.X, r.Y, If(Single.IsNaN(Width), r.Width, Width), If(Single.IsNaN(Height), r.Height, Height))
@@ -137,6 +150,10 @@ Namespace MindFusion.Diagramming.Components
         Friend Near As Boolean
 
         Public Property Text As String = ""
+
+        Friend Overrides Function State() As String
+            Return Text
+        End Function
 
         Friend Overrides Sub DrawSelf(ByVal g As Graphics, ByVal r As RectangleF)
             If String.IsNullOrEmpty(Text) Then Return

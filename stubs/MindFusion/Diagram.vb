@@ -269,8 +269,30 @@ Namespace MindFusion.Diagramming
         End Sub
 
         Public ReadOnly Property Pages As New ObservableCollection(Of DiagramPage)
-        ''' <summary>Set by edits of the pages; cleared by whoever saves the document.</summary>
+
+        Private _dirty As Boolean
+
+        ''' <summary>
+        ''' Set by edits of the pages, and by a change to what one of their items shows since the flag
+        ''' was last cleared; cleared by whoever saves the document.
+        ''' </summary>
         Public Property Dirty As Boolean
+            Get
+                Return _dirty OrElse Items().Any(Function(i) i.CleanState IsNot Nothing AndAlso i.CleanState <> i.State())
+            End Get
+            Set(ByVal value As Boolean)
+                _dirty = value
+                If Not value Then
+                    For Each i In Items()
+                        i.CleanState = i.State()
+                    Next
+                End If
+            End Set
+        End Property
+
+        Private Function Items() As IEnumerable(Of DiagramItem)
+            Return Pages.SelectMany(Function(p) p.Nodes.Cast(Of DiagramItem)().Concat(p.Links))
+        End Function
 
         Friend Event Changed As EventHandler
 

@@ -74,6 +74,14 @@ Namespace MindFusion.Diagramming
             End If
         End Sub
 
+        ''' <summary>What the item showed when the document was last marked clean; Nothing if added since.</summary>
+        Friend CleanState As String
+
+        ''' <summary>What the item shows that the program may change after adding it: its texts and images.</summary>
+        Friend Overridable Function State() As String
+            Return ""
+        End Function
+
         Friend Sub Save(ByVal xmlElement As XmlElement, ByVal context As XmlPersistContext)
             SaveToXml(xmlElement, context)
         End Sub
@@ -217,6 +225,10 @@ Namespace MindFusion.Diagramming
             End If
         End Sub
 
+        Friend Overrides Function State() As String
+            Return Text & "|" & (Image IsNot Nothing)
+        End Function
+
         Private Function ImageRect(ByVal r As RectangleF) As RectangleF
             If ImageAlign = MindFusion.Drawing.ImageAlign.Stretch Then Return r
             ' Fit: the largest centred rectangle with the image's proportions.
@@ -263,6 +275,10 @@ Namespace MindFusion.Diagramming
         Public ReadOnly Property Destination As DiagramNode
         Public Property Text As String = ""
         Public Property HeadBrush As MindFusion.Drawing.Brush
+
+        Friend Overrides Function State() As String
+            Return Text
+        End Function
 
         ''' <summary>The stand-in has no anchor points: every link leaves from "no anchor" (-1).</summary>
         Public ReadOnly Property OriginAnchor As Integer = -1

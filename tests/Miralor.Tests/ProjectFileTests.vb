@@ -116,6 +116,34 @@ Public Class ProjectFileTests
     End Sub
 
     <Fact>
+    Public Sub TheSavePromptComesOnlyAfterAChangeToTheOpenedProject()
+        Ui.Run(Sub()
+                   TestEnv.FreshData()
+                   Dim main = Ui.StartOffline()
+                   Dim file = SaveProject(main)
+                   Dim prompt = Generic.GetResource("822")
+                   Open(main, file)
+                   Ribbon(main, "New")
+                   Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains(prompt))
+                   ' A field changed in a block's dialog is a change of the project.
+                   Open(main, file)
+                   Dim view = main.tabbeddiagramview_graph
+                   Dim blocco = view.Diagram.Nodes.OfType(Of ShapeNode)().First(Function(n) CStr(n.Tag) = "Delay")
+                   view.Diagram.ActiveItem = blocco
+                   Ui.WhenShown(Of frmData)(Sub(d)
+                                                d.Controls.Find("Delay_value", False).First().Text = "15"
+                                                d.Button_Ok.PerformClick()
+                                            End Sub)
+                   GetType(frmDiagram).GetMethod("NodeDoubleClicked", Flags).Invoke(main, {view.Diagram, New NodeEventArgs(blocco)})
+                   Ui.MessageAnswer = DialogResult.Cancel
+                   ' Without the prompt, Close would go back to the start dialog.
+                   Ui.WhenShown(Of frmMain)(Sub(m) m.Close())
+                   Ribbon(main, "Close")
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains(prompt))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CancelInTheSavePromptKeepsTheWindowOpen()
         Ui.Run(Sub()
                    TestEnv.FreshData()

@@ -98,6 +98,19 @@ Namespace Telerik.WinControls.UI
             End Set
         End Property
 
+        Private raisedText As String
+
+        ' A drop-down list's text changes with its selection; Mono's ComboBox raises no TextChanged then.
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            If Text <> raisedText Then OnTextChanged(EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            raisedText = Text
+            MyBase.OnTextChanged(e)
+        End Sub
+
         Public Property AllowShowFocusCues As Boolean = True
 
         Protected Overrides ReadOnly Property ShowFocusCues As Boolean

@@ -75,6 +75,31 @@ Public Class ConfigFilesTests
     End Sub
 
     <Fact>
+    Public Sub TheVariableTypeChoosesTheFieldsShown()
+        Ui.Run(Sub()
+                   TestEnv.FreshData()
+                   Dim main = Ui.StartOffline()
+                   Dim f = Open(Of frmVariabili)(main, "Variables")
+                   f.listVariables.CurrentRow = f.listVariables.Rows(7)
+                   f.txtType.SelectedIndex = f.txtType.FindStringExact("Date")
+                   Assert.False(f.txtLocationReg.Visible)
+                   f.txtType.SelectedIndex = f.txtType.FindStringExact("String(EPROM)")
+                   Assert.True(f.GroupAltern.Visible)
+                   Assert.False(f.groupFormat.Visible)
+                   Assert.True(f.txtLocationReg.Visible)
+                   f.checkAltern.Checked = True
+                   f.txtTriggerReg.Text = "120"
+                   f.txtMask.Text = "4"
+                   f.btnOk1.PerformClick()
+                   f = Open(Of frmVariabili)(main, "Variables")
+                   f.listVariables.CurrentRow = f.listVariables.Rows(7)
+                   Assert.True(f.GroupAltern.Visible)
+                   Assert.Equal({"120", "4"}, {f.txtTriggerReg.Text, f.txtMask.Text})
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AWizardEntryKeepsItsDatesWhenReadInAnotherCulture()
         Ui.Run(Sub()
                    TestEnv.FreshData()

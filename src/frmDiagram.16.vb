@@ -1,7 +1,7 @@
 Partial Public Class frmDiagram
     Inherits System.Windows.Forms.Form
 
-    ' Where the downloads go in the device EEPROM (notes/download.md). The program image sits at
+    ' Where the downloads go in the device EEPROM. The program image sits at
     ' 512, the base the linearisation table pointers (PuntatoreTabIn/Out, frmDiagram.9.vb) add to
     ' image offsets; the logger tables follow the IP table (0x4000 + 30n, frmConfig.8.vb).
     Private Const INDIRIZZO_PROGRAMMA As Integer = &H200

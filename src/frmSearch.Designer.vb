@@ -74,7 +74,6 @@ Partial Class frmSearch
         Me.setascontroller_item = New System.Windows.Forms.ToolStripMenuItem()
         Me.viewhomepage_item = New System.Windows.Forms.ToolStripMenuItem()
         Me.setipaddress_item = New System.Windows.Forms.ToolStripMenuItem()
-        Me.searchsubnodes_item = New System.Windows.Forms.ToolStripMenuItem()
         Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
         Me.SuspendLayout()
         '
@@ -314,7 +313,7 @@ Partial Class frmSearch
         '
         'rightclick_menu
         '
-        Me.rightclick_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.setascontroller_item, Me.viewhomepage_item, Me.setipaddress_item, Me.searchsubnodes_item})
+        Me.rightclick_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.setascontroller_item, Me.viewhomepage_item, Me.setipaddress_item})
         Me.rightclick_menu.Name = "rightclick_menu"
         Me.setascontroller_item.Name = "setascontroller_item"
         Me.setascontroller_item.Text = "Set as controller"
@@ -322,8 +321,6 @@ Partial Class frmSearch
         Me.viewhomepage_item.Text = "View homepage"
         Me.setipaddress_item.Name = "setipaddress_item"
         Me.setipaddress_item.Text = "Set IP address"
-        Me.searchsubnodes_item.Name = "searchsubnodes_item"
-        Me.searchsubnodes_item.Text = "Search subnodes"
         '
         'frmSearch
         '
@@ -356,7 +353,6 @@ Partial Class frmSearch
     Friend WithEvents setascontroller_item As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents viewhomepage_item As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents setipaddress_item As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents searchsubnodes_item As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Bind_btn As Telerik.WinControls.UI.RadButton
     Friend WithEvents Bind_list As Telerik.WinControls.UI.RadTreeView
     Friend WithEvents Bind_panel As System.Windows.Forms.Panel

@@ -1,7 +1,8 @@
 ' Stand-in for the controller device, for running and testing the program here. It answers
 ' Modbus TCP (functions 1-6, 15, 16 and 0x14 EEPROM read/write) on 127.0.0.1 and the UDP
-' discovery on port 30718, keeping registers, coils and EEPROM in memory. It does not run the
-' downloaded program: it only keeps it, readable back.
+' discovery on port 30718, keeping registers, coils and EEPROM in memory. It keeps the
+' downloaded program, readable back, and does not execute its blocks: a run to breakpoint stops
+' at the first block flagged with a breakpoint, and a step follows the block's next-command bytes.
 ' Usage: DeviceStandIn.exe [--port 502] [--unit 1] [--name MIRALOR] [--mac 00-11-22-33-44-55]
 '        [--ip 127.0.0.1]
 Imports System.Net

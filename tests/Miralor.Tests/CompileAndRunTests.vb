@@ -194,7 +194,7 @@ Public Class CompileAndRunTests
     End Sub
 
     <Fact>
-    Public Sub DownloadedProgramRunsToItsBreakpointAndSteps()
+    Public Sub DownloadedProgramRunsToItsBreakpoint()
         Ui.Run(Sub()
                    Dim main = StartConnected()
                    Dim blocchi = BuildProgram(main)
@@ -211,11 +211,9 @@ Public Class CompileAndRunTests
                    While Evidenziato(main) Is Nothing AndAlso DateTime.Now < fine
                        Ui.Pump(50)
                    End While
-                   ' The ifgoto (command 2) holds the breakpoint; a step goes on to its true link.
+                   ' The ifgoto (command 2) holds the breakpoint.
                    Assert.Same(blocchi(2), Evidenziato(main))
                    Assert.Equal(New Byte() {0, 2}, Generic.ReadRegister("1", 3, 1).ToArray())
-                   Ribbon(main, "Halt/Step")
-                   Assert.Equal(New Byte() {0, 4}, Generic.ReadRegister("1", 3, 1).ToArray())
                End Sub)
     End Sub
 

@@ -551,7 +551,7 @@ Public Class Compilatore
 
     End Function
     ''' <summary>
-    ''' AH is the most significant byte. With ConSegno, totals above 2^31 are lowered by 2^32, so FF
+    ''' AH is the most significant byte. With ConSegno, totals from 2^31 up are lowered by 2^32, so FF
     ''' FF FF FF gives -1.
     ''' </summary>
     Public Shared Function ByteToLong(ByVal AH As Byte, ByVal AL As Byte, ByVal BH As Byte, ByVal BL As Byte, ByVal ConSegno As Boolean) As Double
@@ -564,7 +564,7 @@ Public Class Compilatore
         valore = valore + BL
 
         If ConSegno Then
-            If valore > 2147483648 Then valore = valore - OFFSET_4
+            If valore >= 2147483648 Then valore = valore - OFFSET_4
         End If
 
         Return valore
@@ -580,7 +580,7 @@ Public Class Compilatore
         Dim temp As Double = 0
 
         Dim segno As Object
-        If Esp >= 127 Then
+        If Esp >= 128 Then
             segno = 1
             Esp = Esp - 128
         Else
@@ -606,6 +606,12 @@ Public Class Compilatore
             mant = mant - 8388608
             Esp = Esp + 1
         End If
+
+        If Esp = 0 And mant = 0 Then Return temp
+        ' An exponent of 255 marks Infinity when the fraction is 0, and NaN otherwise. With a 0
+        ' fraction the top mantissa bit was not moved, so that exponent shows here as Esp 254.
+        If Esp = 255 Then Return Double.NaN
+        If Esp = 254 And mant = 8388608 Then Return ((-1) ^ segno) * Double.PositiveInfinity
 
         Dim temp1 As Object = (1 + (mant / 8388608)) * ((-1) ^ segno)
 

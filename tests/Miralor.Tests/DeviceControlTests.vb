@@ -75,17 +75,23 @@ Public Class DeviceControlTests
         Ui.Run(Sub()
                    Dim main = StartConnected()
                    Generic.WriteRegister("1", 12, 4321)
+                   ' %R20-21 shown as a Long holding -2^31 (low word first), %R22-23 as a Float holding 0.
+                   Generic.WriteRegisters("1", 20, {0, 0, &H80, 0, 0, 0, 0, 0})
+                   CType(main.datagridview_register.Rows(20).DataBoundItem, RegisterLine).RegisterType = RegisterLine.RegisterAddressType.Long_
+                   CType(main.datagridview_register.Rows(22).DataBoundItem, RegisterLine).RegisterType = RegisterLine.RegisterAddressType.Float
                    main.WatchButton.PerformClick()
                    Dim watch = Application.OpenForms.OfType(Of frmWatch)().Single()
-                   watch.ComboBox_SelectReg.SelectedIndex = 12
-                   watch.Button_AddReg.PerformClick()
+                   For Each r In {12, 20, 22}
+                       watch.ComboBox_SelectReg.SelectedIndex = r
+                       watch.Button_AddReg.PerformClick()
+                   Next
                    watch.StartRead_btn.PerformClick()
                    Ui.Pump(1500)
                    watch.stop_btn.PerformClick()
-                   Assert.Equal("4321", CStr(main.datagridview_register.Rows(12).Cells(1).Value))
+                   Assert.Equal({"4321", "-2147483648", "0"}, {12, 20, 22}.Select(Function(r) CStr(main.datagridview_register.Rows(r).Cells(1).Value)))
                    watch.Close()
                    Dim saved = XDocument.Load(Global.Miralor.My.MySettings.Default.DirectoryXml & "Watch.xml")
-                   Assert.Equal("%R12", saved.Root.Elements().Single().Element("Address").Value)
+                   Assert.Equal({"%R12", "%R20", "%R22"}, saved.Root.Elements().Select(Function(x) x.Element("Address").Value))
                End Sub)
     End Sub
 

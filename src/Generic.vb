@@ -83,6 +83,10 @@ Public Class Generic
         Select Case connectionMode
             Case Device.ConnectionType.SocketTcp
 
+                If TcpClient IsNot Nothing Then
+                    TcpClient.Close()
+                End If
+
                 TcpClient = New TcpClient
 
                 Try
@@ -193,10 +197,8 @@ Public Class Generic
         Try
 
             If TcpClient IsNot Nothing Then
-                If TcpClient.Connected Then
-                    TcpClient.Close()
-                    isConnected = False
-                End If
+                TcpClient.Close()
+                isConnected = False
             End If
 
             If SerialPort IsNot Nothing Then
@@ -292,6 +294,12 @@ Public Class Generic
                     ' from the request.
                     If StringaTX(1) = &H14 And StringaTX(2) = &H2 Then
                         procAddrLen = StringaTX(6)
+                    End If
+
+                    ' Register write replies carry no count byte: everything between the
+                    ' first 3 bytes and the CRC is returned.
+                    If StringaTX(1) = &H6 Or StringaTX(1) = &H10 Then
+                        procAddrLen = readComAttempt.Length - 5
                     End If
 
                     Dim routeRes As Byte() = Nothing
@@ -412,7 +420,7 @@ Public Class Generic
 
                 End If
 
-                Return {CByte("h")}
+                Return {CByte(AscW("h"c))}
 
             End If
 
@@ -709,10 +717,10 @@ Public Class Generic
         If Result IsNot Nothing Then
             listResult = Result.ToList
         Else
-            If listResult Is Nothing And Not ErrorTransmitConfig Then
+            If Result Is Nothing And Not ErrorTransmitConfig Then
                 isConnected = False
                 Return Nothing
-            ElseIf listResult Is Nothing And ErrorTransmitConfig Then
+            ElseIf Result Is Nothing And ErrorTransmitConfig Then
                 Return Nothing
             ElseIf listResult.Count = 0 And ErrorTransmitConfig Then
                 listResult = Nothing

@@ -110,7 +110,7 @@ Public Class NodeCommentoInfo
 		MessageBox.Show("The image was clicked.")
 	End Sub
 	Public Function HasComment() As Boolean
-		Return If(_image Is Nothing, False, True)
+		Return If(_image Is Nothing, False, _image.Image IsNot Nothing)
 	End Function
 
 

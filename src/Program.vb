@@ -141,7 +141,7 @@ Partial Public Class frmModbusTerminal
         'start = cursore da dove partire
         'number = numero di pin da gestire
 
-        If Val(TextBox_number.Text) = 0 Then
+        If Val(TextBox_number.Text) <= 0 Then
             ' Val reads only the leading number in the text, so empty or non-numeric input gives 0
             ' and lands here as well. Text like "12abc" counts as 12.
             MessageBox.Show(GetResource("465"))

@@ -51,17 +51,20 @@ Public Class RWBlockControl
       End Get
       Set(ByVal value As String)
          _setData = False
-         ' The device must be set first, because changing it reloads the resources and resets From
-         ' and To to the XML defaults. An unknown name gives index -1 and clears the selection.
-         cbDevice.SelectedIndex = cbDevice.Items.IndexOf((From d In cbDevice.Items Where d = value.Split("|")(0) Select d).FirstOrDefault)
-         tbRemoteAddress.Text = value.Split("|")(1)
-         cbResource.SelectedIndex = cbResource.Items.IndexOf((From i In cbResource.Items Where i.Value = value.Split("|")(2) Select i).FirstOrDefault)
-         ' From goes before To because From raises the To minimum, and a To value outside its
-         ' range throws.
-         nuFrom.Value = Int32.Parse(value.Split("|")(3))
-         nuTo.Value = Int32.Parse(value.Split("|")(4))
-         _data = value
-         _setData = True
+         Try
+            ' The device must be set first, because changing it reloads the resources and resets From
+            ' and To to the XML defaults. An unknown name gives index -1 and clears the selection.
+            cbDevice.SelectedIndex = cbDevice.Items.IndexOf((From d In cbDevice.Items Where d = value.Split("|")(0) Select d).FirstOrDefault)
+            tbRemoteAddress.Text = value.Split("|")(1)
+            cbResource.SelectedIndex = cbResource.Items.IndexOf((From i In cbResource.Items Where i.Value = value.Split("|")(2) Select i).FirstOrDefault)
+            ' From goes before To because From raises the To minimum, and a To value outside its
+            ' range throws.
+            nuFrom.Value = Int32.Parse(value.Split("|")(3))
+            nuTo.Value = Int32.Parse(value.Split("|")(4))
+            _data = value
+         Finally
+            _setData = True
+         End Try
       End Set
    End Property
 
@@ -141,8 +144,8 @@ Public Class RWBlockControl
       End If
 
 
-      ' With no resources, no item gets selected and SetDataProperty below fails on a null
-      ' SelectedItem.
+      ' With no resources, no item gets selected and SetDataProperty below leaves the resource
+      ' field empty.
       If cbResource.Items.Count > 0 Then
          cbResource.SelectedIndex = 0
       End If
@@ -255,7 +258,9 @@ Public Class RWBlockControl
       _data &= "|"
       ' Stores the resource's value, not its display name, and writes each field whether it is
       ' visible or not. A pipe in the device name or address shifts every later field.
-      _data &= cbResource.SelectedItem.Value.ToString
+      If cbResource.SelectedItem IsNot Nothing Then
+         _data &= cbResource.SelectedItem.Value.ToString
+      End If
       _data &= "|"
       _data &= nuFrom.Value.ToString
       _data &= "|"

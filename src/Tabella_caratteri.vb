@@ -199,8 +199,8 @@ Module Tabella_caratteri
         tabella_caratteri.Add(127, Chr(127))
         ' From 128 on ChrW is used; it takes a code point directly and, unlike Chr for 128 to 255,
         ' does not depend on the thread's ANSI code page. In 128 to 159 most bytes map to a code
-        ' point above 255, for example 128 to &H20AC and 130 to &H201A. Only 129, 141, 143, 144,
-        ' 147, 148 and 157 map to the code point with the same number.
+        ' point above 255, for example 128 to &H20AC and 130 to &H201A. Only 129, 141, 143, 144
+        ' and 157 map to the code point with the same number.
         tabella_caratteri.Add(128, ChrW(&H20AC))
         tabella_caratteri.Add(129, ChrW(129))
         tabella_caratteri.Add(130, ChrW(&H201A))
@@ -220,8 +220,8 @@ Module Tabella_caratteri
         tabella_caratteri.Add(144, ChrW(144))
         tabella_caratteri.Add(145, ChrW(&H2018))
         tabella_caratteri.Add(146, ChrW(&H2019))
-        tabella_caratteri.Add(147, ChrW(147))
-        tabella_caratteri.Add(148, ChrW(148))
+        tabella_caratteri.Add(147, ChrW(&H201C))
+        tabella_caratteri.Add(148, ChrW(&H201D))
         tabella_caratteri.Add(149, ChrW(&H2022))
         tabella_caratteri.Add(150, ChrW(&H2013))
         tabella_caratteri.Add(151, ChrW(&H2014))
@@ -467,7 +467,7 @@ Module Tabella_caratteri
         tabella_byte.Add(Chr(126), 126)
         tabella_byte.Add(Chr(127), 127)
         ' The 128 to 159 keys are the same code points used above, not ChrW(128) to ChrW(159).
-        ' Code points 128, 130 to 140, 142, 145, 146, 149 to 156, 158 and 159 have no key and read
+        ' Code points 128, 130 to 140, 142, 145 to 156, 158 and 159 have no key and read
         ' back as 0. None of the code points above 255 falls in 0 to 255, so no key repeats and no
         ' Add throws.
         tabella_byte.Add(ChrW(&H20AC), 128)
@@ -489,8 +489,8 @@ Module Tabella_caratteri
         tabella_byte.Add(ChrW(144), 144)
         tabella_byte.Add(ChrW(&H2018), 145)
         tabella_byte.Add(ChrW(&H2019), 146)
-        tabella_byte.Add(ChrW(147), 147)
-        tabella_byte.Add(ChrW(148), 148)
+        tabella_byte.Add(ChrW(&H201C), 147)
+        tabella_byte.Add(ChrW(&H201D), 148)
         tabella_byte.Add(ChrW(&H2022), 149)
         tabella_byte.Add(ChrW(&H2013), 150)
         tabella_byte.Add(ChrW(&H2014), 151)

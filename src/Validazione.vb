@@ -20,7 +20,7 @@ Public Class Validazione
         If s = String.Empty Then
             Return True
         End If
-        Dim pattern As String = "(^\d{1,3}\.\d{1,3}\.\d{1,3}\.\d{1,3}$)"
+        Dim pattern As String = "(^[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}$)"
 
         ' Create a Regex   
         Dim rgIPAddress As New Regex(pattern)
@@ -44,7 +44,7 @@ Public Class Validazione
         If s = String.Empty Then
             Return True
         End If
-        Dim pattern As String = "(^\d{1,5}$)"
+        Dim pattern As String = "(^[0-9]{1,5}$)"
 
         ' Create a Regex  
         Dim rgPort As New Regex(pattern)
@@ -65,7 +65,7 @@ Public Class Validazione
 
         ' No empty shortcut here: an empty value fails the pattern and is invalid. Accepted range
         ' is 0 to 255.
-        Dim pattern As String = "(^\d{1,3}$)"
+        Dim pattern As String = "(^[0-9]{1,3}$)"
 
         ' Create a Regex  
         Dim rgIPAddress As New Regex(pattern)
@@ -276,9 +276,10 @@ Public Class Validazione
                         'handle backspace key as needed
                         e.Handled = True
                     Else
-                        ' The candidate text assumes the key is appended at the end of the current
-                        ' text; Handled = True discards the key.
-                        e.Handled = Not ScritturaPorta(CType(sender, Telerik.WinControls.UI.RadTextBox).Text & e.KeyChar)
+                        ' The candidate text replaces the current selection with the key at the
+                        ' caret; Handled = True discards the key.
+                        Dim tbPort As Telerik.WinControls.UI.RadTextBox = CType(sender, Telerik.WinControls.UI.RadTextBox)
+                        e.Handled = Not ScritturaPorta(tbPort.Text.Remove(tbPort.SelectionStart, tbPort.SelectionLength).Insert(tbPort.SelectionStart, e.KeyChar.ToString()))
                     End If
 
 
@@ -295,7 +296,8 @@ Public Class Validazione
                         'handle backspace key as needed
                         e.Handled = True
                     Else
-                        e.Handled = Not ScritturaIDDevice(CType(sender, Telerik.WinControls.UI.RadTextBox).Text & e.KeyChar)
+                        Dim tbNode As Telerik.WinControls.UI.RadTextBox = CType(sender, Telerik.WinControls.UI.RadTextBox)
+                        e.Handled = Not ScritturaIDDevice(tbNode.Text.Remove(tbNode.SelectionStart, tbNode.SelectionLength).Insert(tbNode.SelectionStart, e.KeyChar.ToString()))
                     End If
 
 
@@ -310,7 +312,8 @@ Public Class Validazione
                         'handle backspace key as needed
                         e.Handled = True
                     Else
-                        e.Handled = Not ScritturaIDDevice(CType(sender, Windows.Forms.TextBox).Text & e.KeyChar)
+                        Dim tbAddr As Windows.Forms.TextBox = CType(sender, Windows.Forms.TextBox)
+                        e.Handled = Not ScritturaIDDevice(tbAddr.Text.Remove(tbAddr.SelectionStart, tbAddr.SelectionLength).Insert(tbAddr.SelectionStart, e.KeyChar.ToString()))
                     End If
 
                 ' Digits only, no length limit, and no Validating rule for these names.
@@ -339,7 +342,8 @@ Public Class Validazione
 
                         ' The 10-character cap covers typed text only; the backslashes added on
                         ' Validating can take it to 12, e.g. abcdefghij becomes \abcdefghij\.
-                        e.Handled = ScritturaDeviceLogFolder(CType(sender, Windows.Forms.TextBox).Text & e.KeyChar)
+                        Dim tbFolder As Windows.Forms.TextBox = CType(sender, Windows.Forms.TextBox)
+                        e.Handled = ScritturaDeviceLogFolder(tbFolder.Text.Remove(tbFolder.SelectionStart, tbFolder.SelectionLength).Insert(tbFolder.SelectionStart, e.KeyChar.ToString()))
                     End If
             End Select
 

@@ -77,7 +77,7 @@ Public Class ConfigTests
     End Sub
 
     <Fact>
-    Public Sub AnAddressAbove255IsRefused()
+    Public Sub TheAddressFieldTakesLatinDigitsUpTo255AndTypesOverASelection()
         Ui.Run(Sub()
                    Dim f = OpenConfig()
                    f.Address_txt.Text = "256"
@@ -85,6 +85,15 @@ Public Class ConfigTests
                    Assert.Equal(Drawing.Color.LightPink, f.Address_txt.BackColor)
                    f.Address_txt.Text = "255"
                    Assert.True(f.ValidateChildren())
+                   ' Digits of another script (Arabic-Indic 2 and 5) pass the keys but are refused as an address.
+                   f.Address_txt.Text = ChrW(&H662) & ChrW(&H665)
+                   Assert.False(f.ValidateChildren())
+                   ' A digit typed over the selected full address replaces it.
+                   f.Address_txt.Text = "255"
+                   f.Address_txt.SelectAll()
+                   Dim key As New KeyPressEventArgs("7"c)
+                   GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Address_txt, {key})
+                   Assert.False(key.Handled)
                End Sub)
     End Sub
 

@@ -299,7 +299,6 @@ Partial Public Class frmConfig
             udpSocket.Connect(endPoint)
             udpSocket.Send(ntpData)
             udpSocket.Receive(ntpData)
-        Catch ex As Exception
         Finally
             udpSocket.Close()
         End Try

@@ -105,63 +105,66 @@ Partial Public Class frmConfig
                         End If
 
 
-                        Dim datiEprom As New List(Of Byte)
-                        ' Model 9 stores the values at EEPROM 28 to 34 with the IntToByte bytes in
-                        ' their given order. The other models use 7550 to 7556 with the two bytes
-                        ' swapped. Each value takes two bytes, so the addresses step by 2. CInt
-                        ' throws on empty or non-numeric text.
-                        Dim bArray() As Byte = IntToByte(CInt(SafeValue_txt0.Text))
-                        If cell = 9 Then
-                            datiEprom.Add(bArray(0)) : datiEprom.Add(bArray(1))
-                            WriteEprom(Me.Address_txt.Text, 32, datiEprom.ToArray())
-                        Else
-                            datiEprom.Add(bArray(1)) : datiEprom.Add(bArray(0))
-                            WriteEprom(Me.Address_txt.Text, 7554, datiEprom.ToArray())
-                        End If
+                        Try
+                            Dim datiEprom As New List(Of Byte)
+                            ' Model 9 stores the values at EEPROM 28 to 34 with the IntToByte bytes in
+                            ' their given order. The other models use 7550 to 7556 with the two bytes
+                            ' swapped. Each value takes two bytes, so the addresses step by 2. CInt
+                            ' throws on empty or non-numeric text.
+                            Dim bArray() As Byte = IntToByte(CInt(SafeValue_txt0.Text))
+                            If cell = 9 Then
+                                datiEprom.Add(bArray(0)) : datiEprom.Add(bArray(1))
+                                WriteEprom(Me.Address_txt.Text, 32, datiEprom.ToArray())
+                            Else
+                                datiEprom.Add(bArray(1)) : datiEprom.Add(bArray(0))
+                                WriteEprom(Me.Address_txt.Text, 7554, datiEprom.ToArray())
+                            End If
 
 
-                        datiEprom.Clear()
-                        bArray = IntToByte(CInt(SafeValue_txt1.Text))
-                        If cell = 9 Then
-                            datiEprom.Add(bArray(0)) : datiEprom.Add(bArray(1))
-                            WriteEprom(Me.Address_txt.Text, 34, datiEprom.ToArray())
-                        Else
-                            datiEprom.Add(bArray(1)) : datiEprom.Add(bArray(0))
-                            WriteEprom(Me.Address_txt.Text, 7556, datiEprom.ToArray())
+                            datiEprom.Clear()
+                            bArray = IntToByte(CInt(SafeValue_txt1.Text))
+                            If cell = 9 Then
+                                datiEprom.Add(bArray(0)) : datiEprom.Add(bArray(1))
+                                WriteEprom(Me.Address_txt.Text, 34, datiEprom.ToArray())
+                            Else
+                                datiEprom.Add(bArray(1)) : datiEprom.Add(bArray(0))
+                                WriteEprom(Me.Address_txt.Text, 7556, datiEprom.ToArray())
 
-                        End If
+                            End If
 
-                        datiEprom.Clear()
-                        '---------------------------
-                        bArray = IntToByte(CInt(PowerUp_txt0.Text))
-                        If cell = 9 Then
-                            datiEprom.Add(bArray(0)) : datiEprom.Add(bArray(1))
-                            WriteEprom(Me.Address_txt.Text, 28, datiEprom.ToArray())
-                        Else
-                            datiEprom.Add(bArray(1)) : datiEprom.Add(bArray(0))
-                            WriteEprom(Me.Address_txt.Text, 7550, datiEprom.ToArray())
+                            datiEprom.Clear()
+                            '---------------------------
+                            bArray = IntToByte(CInt(PowerUp_txt0.Text))
+                            If cell = 9 Then
+                                datiEprom.Add(bArray(0)) : datiEprom.Add(bArray(1))
+                                WriteEprom(Me.Address_txt.Text, 28, datiEprom.ToArray())
+                            Else
+                                datiEprom.Add(bArray(1)) : datiEprom.Add(bArray(0))
+                                WriteEprom(Me.Address_txt.Text, 7550, datiEprom.ToArray())
 
-                        End If
+                            End If
 
 
-                        datiEprom.Clear()
-                        bArray = IntToByte(CInt(PowerUp_txt1.Text))
-                        If cell = 9 Then
-                            datiEprom.Add(bArray(0)) : datiEprom.Add(bArray(1))
-                            WriteEprom(Me.Address_txt.Text, 30, datiEprom.ToArray())
-                        Else
-                            datiEprom.Add(bArray(1)) : datiEprom.Add(bArray(0))
-                            WriteEprom(Me.Address_txt.Text, 7552, datiEprom.ToArray())
+                            datiEprom.Clear()
+                            bArray = IntToByte(CInt(PowerUp_txt1.Text))
+                            If cell = 9 Then
+                                datiEprom.Add(bArray(0)) : datiEprom.Add(bArray(1))
+                                WriteEprom(Me.Address_txt.Text, 30, datiEprom.ToArray())
+                            Else
+                                datiEprom.Add(bArray(1)) : datiEprom.Add(bArray(0))
+                                WriteEprom(Me.Address_txt.Text, 7552, datiEprom.ToArray())
 
-                        End If
+                            End If
 
-                        ' Only a board that was in release is put back. A board that was already
-                        ' in debug stays in debug.
-                        If rd1.Item(0) = "85" Then
-                            Dim setRelease(0) As Byte
-                            setRelease(0) = 85
-                            WriteEprom(Me.Address_txt.Text, 19, setRelease)
-                        End If
+                        Finally
+                            ' Only a board that was in release is put back. A board that was already
+                            ' in debug stays in debug.
+                            If rd1.Item(0) = "85" Then
+                                Dim setRelease(0) As Byte
+                                setRelease(0) = 85
+                                WriteEprom(Me.Address_txt.Text, 19, setRelease)
+                            End If
+                        End Try
 
                     Case 19
                         '1OUT 0 - 10V
@@ -423,7 +426,8 @@ Partial Public Class frmConfig
                         ' this unpadded join.
                         id = Hex(risposta(0)).ToString + Hex(risposta(1)).ToString + Hex(risposta(2)).ToString + Hex(risposta(3)).ToString
                         Dim status As New List(Of Byte)
-                        Dim readRelease As String = readEprom(address, 19, 1).Item(0)
+                        Dim rdRelease As List(Of Byte) = readEprom(address, 19, 1)
+                        Dim readRelease As String = If(rdRelease Is Nothing, "", CStr(rdRelease.Item(0)))
                         Dim stato As List(Of Byte)
                         Dim stat As String
                         ' Same mode byte as in SetAll_btn_Click: 85 is release, 86 is debug.

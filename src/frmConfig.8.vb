@@ -69,7 +69,7 @@ Partial Public Class frmConfig
     Private Sub btn_scan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_scan.Click
 
 
-        frmScanMaster.Text = GetResource("883") & "Baud-rate " & BaudRate1_combo.SelectedText & " ,Parity " & Par1_combo.SelectedText & " ,Stop bit " & Stopbit1_combo.SelectedText
+        frmScanMaster.Text = GetResource("883") & "Baud-rate " & BaudRate1_combo.Text & " ,Parity " & Par1_combo.Text & " ,Stop bit " & Stopbit1_combo.Text
 
 
         If frmScanMaster.Visible = False Then

@@ -13,10 +13,11 @@ Public Class frmData
     Dim shapeid As Integer
     Private ReadOnly diagramPages() As String
     ''' <summary>
-    ''' This list persists between OK clicks until ButtonOkClick clears it on Cancel.
+    ''' This list is emptied by checkDataType at the start of every check.
     ''' </summary>
     Dim dataTypeWarningList As New List(Of String)
     Dim devFirmware As String
+    Dim loadFailed As Boolean = False
 
     Private _table As Tables = New Tables
 
@@ -70,6 +71,7 @@ Public Class frmData
             ' If the definition file cannot be loaded, no rows are built and the message names the
             ' firmware code that was looked for.
             MessageBox.Show(Generic.GetResource("807") & devFirmware)
+            loadFailed = True
             Me.Close()
             Exit Sub
         End Try
@@ -800,6 +802,7 @@ Public Class frmData
 
 
         Me.LoadDefault()
+        If loadFailed Then Exit Sub
 
         ' carica i valori dal file di configurazione
         Dim xmlDoc As XmlDocument = New XmlDocument
@@ -970,6 +973,7 @@ Public Class frmData
     ''' Type 1 --&gt; 2".
     ''' </summary>
     Private Function checkDataType() As DialogResult
+        dataTypeWarningList.Clear()
         'tutte le combo che prevdono il type
         For Each cCtrl In (From c As Object In Me.Controls
                             Where CType(c, Control).Name.Contains("_type") And TypeOf (c) Is ComboBox
@@ -1172,11 +1176,12 @@ Public Class frmData
                 ' Long.TryParse writes into myVal. Only values inside the range of the destination
                 ' type set by Dest_type are accepted: 0 is 0..65535, 1 is -32768..32767, 2 is
                 ' 0..4294967295 and 3 is the Int32 range. For 4 the text is only reformatted and
-                ' not range-checked.
+                ' not range-checked. Other types refuse text whose part before the first comma is
+                ' not a whole number; an empty field is left to OK's empty-field warning.
                 Dim myVal As Long = Long.MinValue
 
                 'Value inserito in output con formattazione
-                Long.TryParse(CType(sender, ComboBox).Text, myVal)
+                If Not Long.TryParse(CType(sender, ComboBox).Text.Split(","c)(0), myVal) AndAlso typeId <> 4 AndAlso CType(sender, ComboBox).Text <> "" Then myVal = Long.MinValue
                 Dim checkVal As Boolean
                 checkVal = True
                 Dim infoMsg As String = ""

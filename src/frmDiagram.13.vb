@@ -280,7 +280,7 @@ Partial Public Class frmDiagram
 
                 Dim idNodoDaEliminare As String = DirectCast(Me.tabbeddiagramview_graph.Diagram.Selection.Nodes(posizioneNodoDaeliminare), DiagramNode).Id.ToString()
 
-                If Me.tabbeddiagramview_graph.Diagram.ActiveItem.Id IsNot Nothing Then
+                If Me.tabbeddiagramview_graph.Diagram.ActiveItem Is Nothing OrElse Me.tabbeddiagramview_graph.Diagram.ActiveItem.Id IsNot Nothing Then
                     Dim doc As New XmlDocument()
                     doc.XmlResolver = Nothing
                     Dim docDati = My.Settings.DirectoryXml + "Dati.xml"
@@ -371,8 +371,11 @@ Partial Public Class frmDiagram
         xRoot2.ElementName = "ArrayOfRegisterLineWatch"
         Dim reader2 As New XmlSerializer(GetType(List(Of RegisterLine)), xRoot2)
         Dim stream2 As New StreamReader(My.Settings.DirectoryXml + "Watch.xml")
-        Me.reglistWatch = DirectCast(reader2.Deserialize(stream2), List(Of RegisterLine))
-        stream2.Close()
+        Try
+            Me.reglistWatch = DirectCast(reader2.Deserialize(stream2), List(Of RegisterLine))
+        Finally
+            stream2.Close()
+        End Try
 
 
         'modifica o non permetto l'apertura di diverse finestre di watch

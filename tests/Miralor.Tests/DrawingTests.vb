@@ -126,12 +126,16 @@ Public Class DrawingTests
                    Dim view = main.tabbeddiagramview_graph
                    Dim startNode = Node(view, "START"), endNode = Node(view, "END")
                    Dim block = Drop(main, "Delay", New Point(200, 150))
+                   Dim other = Drop(main, "Delay", New Point(200, 250))
                    Dim id = block.Id.ToString()
+                   ' Two blocks at once: deleting the active one leaves no active item for the next.
                    view.Diagram.Selection.Change(startNode)
                    block.Selected = True
+                   other.Selected = True
                    view.Diagram.ActiveItem = block
                    main.DeleteToolStripMenuItem.PerformClick()
                    Assert.DoesNotContain(block, view.Diagram.Nodes)
+                   Assert.DoesNotContain(other, view.Diagram.Nodes)
                    Assert.Null(view.Diagram.FindNodeById("commentInfo" & id))
                    Assert.DoesNotContain(Dati(), Function(x) x.@id = id)
                    ' The Delete key on END.

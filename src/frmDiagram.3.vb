@@ -82,8 +82,8 @@ Partial Public Class frmDiagram
             radpropertygrid_nodes.SelectedObject = prop
 
         Catch ex As Exception
-            ' On any failure the grid keeps its previous object, because SelectedObject is set
-            ' only at the end.
+            ' On any failure the grid is cleared, so it shows no other node's fields.
+            radpropertygrid_nodes.SelectedObject = Nothing
             MessageBox.Show("Err")
         End Try
     End Sub
@@ -101,7 +101,7 @@ Partial Public Class frmDiagram
                 If (nod.GetAttribute("id") = nodeId) Then
                     Dim labels As XmlNodeList = nod.ChildNodes
                     ' Every child of the nodo must be an element. A text or comment child fails
-                    ' this cast, and the exception leaves the panel showing its previous content.
+                    ' this cast, and the exception clears the panel.
                     For Each label As XmlElement In labels
                         If (label.GetAttribute("name") = "Comment") Then
 
@@ -118,6 +118,8 @@ Partial Public Class frmDiagram
             radpropertygrid_nodes.SelectedObject = prop
 
         Catch ex As Exception
+            radpropertygrid_nodes.SelectedObject = Nothing
+            MessageBox.Show("Err")
         End Try
 
 
@@ -126,17 +128,21 @@ Partial Public Class frmDiagram
 #End Region
 
 #Region "Nodo Puntato"
+    Private ToolTipCommentoNodo As System.Windows.Forms.ToolTip
+
     Private Sub NodePointed(sender As Object, e As NodeEventArgs)
         If TypeOf e.Node Is NodeCommentoIcone Then
             Dim myNode = CType(e.Node, NodeCommentoIcone)
             If myNode.HasComment Then
-                Dim ToolTip1 As New System.Windows.Forms.ToolTip
+                If ToolTipCommentoNodo Is Nothing Then
+                    ToolTipCommentoNodo = New System.Windows.Forms.ToolTip
+                End If
 
                 Dim commento As String = ReadCommentFromXML(myNode)
 
                 ' The screen position minus the form position places the tooltip at the cursor,
                 ' and it stays for 1000 ms.
-                ToolTip1.Show(commento, Me, Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y, 1000)
+                ToolTipCommentoNodo.Show(commento, Me, Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y, 1000)
             End If
         End If
     End Sub
@@ -277,6 +283,7 @@ Partial Public Class frmDiagram
                 NodeXDoc.Load(Dati_path)
             Catch ex As Exception
                 MessageBox.Show(GetResource("807") & devFirmware)
+                frm.Dispose()
                 Exit Sub
             End Try
 
@@ -284,6 +291,7 @@ Partial Public Class frmDiagram
             ' Dati.xml is read only after this modal call returns, so the labels below pick up
             ' whatever the dialog has written.
             frm.ShowDialog(Me) 'apro finestra dialogo
+            frm.Dispose()
 
 
             ' Only the first table from Tables.xml is kept. An empty list leaves table unchanged.
@@ -291,8 +299,11 @@ Partial Public Class frmDiagram
                 Dim listaTabelle As New List(Of Tables)
                 Dim serializer As New XmlSerializer(GetType(List(Of Tables)))
                 Dim streamReader As New StreamReader(My.Settings.DirectoryXml & "Tables.xml")
-                listaTabelle = serializer.Deserialize(streamReader)
-                streamReader.Close()
+                Try
+                    listaTabelle = serializer.Deserialize(streamReader)
+                Finally
+                    streamReader.Close()
+                End Try
                 If listaTabelle.Count > 0 Then
                     table = listaTabelle(0)
                 End If
@@ -422,12 +433,12 @@ Partial Public Class frmDiagram
                 ' The first three lines go to Text1 and any further lines to Text2.
                 If iLine < 3 Then
                     If arr(iLine).Contains("Coil") Then
-                        Dim my8 As Byte
-                        ' my8 is a Byte, so a "Coil" line must contain "%R" within its first 255
-                        ' characters. If "%R" is missing, IndexOf returns -1, which does not fit a
-                        ' Byte and throws.
+                        Dim my8 As Integer
+                        ' If "%R" is missing, IndexOf returns -1 and the line is left as it is.
                         my8 = arr(iLine).IndexOf("%R") 'devo togliere "%R"
-                        arr(iLine) = arr(iLine).Remove(my8, 2)
+                        If my8 >= 0 Then
+                            arr(iLine) = arr(iLine).Remove(my8, 2)
+                        End If
                     End If
                     infoCommento.Text1 = infoCommento.Text1 & arr(iLine) & vbCrLf
                 ElseIf iLine >= 3 Then

@@ -248,7 +248,7 @@ Partial Public Class frmDiagram
                 arrayInputBytes = Compilatore.Trasf(valore, 5)
                 If formato = 0 Then
                     ' little indian
-                    arrayInputBytes.Reverse()
+                    Array.Reverse(arrayInputBytes)
                 ElseIf formato = 2 Then
                     ' big indian
                 End If

@@ -33,35 +33,36 @@ Partial Public Class frmMain
             Generic.language = "english"
         End If
 
-        Dim f As New frmSearch()
+        Using f As New frmSearch()
 
-        ' Only a result other than Cancel writes the file and closes this form with OK.
-        If f.ShowDialog() <> DialogResult.Cancel Then
-            Dim xmldoc As New Xml.XmlDocument
-            ' Nothing referenced from inside the file is fetched while loading.
-            xmldoc.XmlResolver = Nothing
-            ' Plain concatenation, so DirectoryXml must end with a path separator.
-            Dim percorso As String = My.Settings.DirectoryXml & "controller.xml"
-            xmldoc.Load(percorso)
-            ' Takes the first device element in document order, at any depth.
-            Dim nodeRoot As Xml.XmlElement = xmldoc.SelectSingleNode("descendant::device")
+            ' Only a result other than Cancel writes the file and closes this form with OK.
+            If f.ShowDialog() <> DialogResult.Cancel Then
+                Dim xmldoc As New Xml.XmlDocument
+                ' Nothing referenced from inside the file is fetched while loading.
+                xmldoc.XmlResolver = Nothing
+                ' Plain concatenation, so DirectoryXml must end with a path separator.
+                Dim percorso As String = My.Settings.DirectoryXml & "controller.xml"
+                xmldoc.Load(percorso)
+                ' Takes the first device element in document order, at any depth.
+                Dim nodeRoot As Xml.XmlElement = xmldoc.SelectSingleNode("descendant::device")
 
-            Dim nodeLanguage As Xml.XmlElement = xmldoc.CreateNode(Xml.XmlNodeType.Element, "Language", "")
-            nodeLanguage.SetAttribute("value", language)
-            ' Appends a new element on every call. Earlier Language elements are kept.
-            nodeRoot.AppendChild(nodeLanguage)
+                Dim nodeLanguage As Xml.XmlElement = xmldoc.CreateNode(Xml.XmlNodeType.Element, "Language", "")
+                nodeLanguage.SetAttribute("value", language)
+                ' Appends a new element on every call. Earlier Language elements are kept.
+                nodeRoot.AppendChild(nodeLanguage)
 
-            xmldoc.Save(percorso)
+                xmldoc.Save(percorso)
 
-            ' Setting OK is what tells the caller to go on.
-            DialogResult = Windows.Forms.DialogResult.OK
-            Close()
+                ' Setting OK is what tells the caller to go on.
+                DialogResult = Windows.Forms.DialogResult.OK
+                Close()
 
-            ' !!!! ATTENZIONE !!!!
-            ' Dopo aver aperto il frmSearch non deve continuare !!!
-            ' Se non si trova la connessione allora si ferma il caricamento dell armdiagram
-            Exit Sub
-        End If
+                ' !!!! ATTENZIONE !!!!
+                ' Dopo aver aperto il frmSearch non deve continuare !!!
+                ' Se non si trova la connessione allora si ferma il caricamento dell armdiagram
+                Exit Sub
+            End If
+        End Using
 
     End Sub
 
@@ -123,7 +124,7 @@ Partial Public Class frmMain
             Close()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub

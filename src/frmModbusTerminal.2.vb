@@ -157,7 +157,7 @@ Partial Public Class frmModbusTerminal
     Private Sub ThreadStart()
 
 
-        While trdStop = False
+        While trdStop = False AndAlso trd Is Thread.CurrentThread
 
             Try
 
@@ -480,7 +480,7 @@ Partial Public Class frmModbusTerminal
                 End If
             Else
 
-                Return {CType("h", Byte)}
+                Return {CByte(AscW("h"c))}
 
             End If
 

@@ -495,6 +495,9 @@ Partial Public Class frmModbusTerminal
         ' An exponent of 0 marks a subnormal number, which has no implicit leading 1 and a fixed
         ' scale of 2^-126. This line overrides the result of the normal formula.
         If esponente = 0 Then valore_float = (mantissa / 8388608) * (2 ^ -126)
+        ' An exponent of 255 marks Infinity when the mantissa is 0, and NaN otherwise.
+        If esponente = 255 Then valore_float = Double.PositiveInfinity
+        If esponente = 255 And mantissa <> 0 Then valore_float = Double.NaN
         If segno = 1 Then valore_float = -valore_float
         Calcola_byte_float_32 = valore_float
     End Function

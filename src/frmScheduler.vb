@@ -407,8 +407,8 @@ Public Class frmScheduler
                 End If
             Case Else
                 If loadCultura <> "en-US" Then
-                    ' If a date does not parse as it-IT, it is left as it is and the fields keep
-                    ' their previous text.
+                    ' If a date does not parse as it-IT, it is left as it is and the fields show
+                    ' it as read with the current culture.
                     Try
                         DateFrom.Text = DateTime.Parse(currentSched.DataInizio, New CultureInfo("it-IT", False)).ToString()
                         DateTo.Text = DateTime.Parse(currentSched.DataFine, New CultureInfo("it-IT", False)).ToString()
@@ -416,7 +416,8 @@ Public Class frmScheduler
                         currentSched.DataInizio = DateTime.Parse(currentSched.DataInizio, New CultureInfo("it-IT", False))
                         currentSched.DataFine = DateTime.Parse(currentSched.DataFine, New CultureInfo("it-IT", False))
                     Catch ex As Exception
-
+                        DateFrom.Value = Convert.ToDateTime(currentSched.DataInizio)
+                        DateTo.Value = Convert.ToDateTime(currentSched.DataFine)
                     End Try
                 Else
 
@@ -434,13 +435,12 @@ Public Class frmScheduler
         End Select
         currentSched.Cultura = loadCultura
 
-        ' If the start date is after the end date, the method stops here. The controls below then
-        ' still show the values of the scheduler shown before.
+        ' If the start date is after the end date, a warning is shown. The controls below are
+        ' still loaded with this scheduler's values.
         Dim dataVerifica1 As Date = Convert.ToDateTime(currentSched.DataInizio)
         Dim dataVerifica2 As Date = Convert.ToDateTime(currentSched.DataFine)
         If Date.Compare(dataVerifica1, dataVerifica2) > 0 Then
             MsgBox(GetResource("860"), MsgBoxStyle.Critical)
-            Exit Sub
         End If
         timeFrom.Text = currentSched.OraInizio
         timeTo.Text = currentSched.OraFine

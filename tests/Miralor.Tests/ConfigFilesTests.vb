@@ -198,7 +198,7 @@ Public Class ConfigFilesTests
     End Sub
 
     <Fact>
-    Public Sub TheFormsRefuseAStartAfterTheEndAndATableOutside2To26Points()
+    Public Sub TheFormsRefuseOrWarnOfAStartAfterTheEndAndRefuseATableOutside2To26Points()
         Ui.Run(Sub()
                    TestEnv.FreshData()
                    Generic.language = "english"
@@ -213,6 +213,29 @@ Public Class ConfigFilesTests
                    Assert.Empty(list)
                    Assert.Contains(Ui.Messages, Function(m) m.Contains(Generic.GetResource("860")))
                    w.Close()
+
+                   ' The scheduler saves a start after the end; shown again, the entry warns and
+                   ' still shows its own fields, not those of the entry shown before.
+                   Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+                   Dim s = Open(Of frmScheduler)(main, "Scheduler")
+                   For Each title In {"A", "B"}
+                       Ui.WhenShown(Of frmWizard)(Sub(x)
+                                                      x.cmbType.SelectedIndex = 1
+                                                      x.txtTitolo.Text = title
+                                                      x.btnOk.PerformClick()
+                                                  End Sub)
+                       s.btnWizard.PerformClick()
+                   Next
+                   s.DateFrom.Value = New Date(2024, 6, 2)
+                   s.DateTo.Value = New Date(2024, 6, 1)
+                   s.txtTime.Text = "5"
+                   s.btnSave.PerformClick()
+                   s.RadListViewLogger.SelectedItem = s.RadListViewLogger.Items(0)
+                   Ui.Messages.Clear()
+                   s.RadListViewLogger.SelectedItem = s.RadListViewLogger.Items(1)
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains(Generic.GetResource("860")))
+                   Assert.Equal({"B", "5"}, {s.txtTitolo.Text, s.txtTime.Text})
+                   s.Close()
 
                    Ui.Messages.Clear()
                    Dim t = Open(Of frmTables)(main, "Tables")

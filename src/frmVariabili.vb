@@ -18,6 +18,7 @@ Public Class frmVariabili
     Private Property listVariabiliString As New List(Of VariabileString)
     Private Property listVariabiliText As New List(Of VariabileText)
     Dim devFirmware As String
+    Dim variabiliLoaded As Boolean
 
 
     Public Sub SetLanguage()
@@ -45,7 +46,7 @@ Public Class frmVariabili
         RadLabel1.Text = Generic.GetResource("639") 'Description
         RadLabel3.Text = Generic.GetResource("640") 'Variable
         RadLabel4.Text = Generic.GetResource("641") 'String
-        RadLabel2.Text = Generic.GetResource("641")
+        RadLabel2.Text = Generic.GetResource("642")
         btnInsertVar.Text = Generic.GetResource("643") 'Insert
         btnInsertString.Text = Generic.GetResource("644") 'Insert
         btnOk3.Text = Generic.GetResource("645") 'OK
@@ -146,6 +147,7 @@ Public Class frmVariabili
                 listVariabili.Add(newItem)
             Next
             listVariables.DataSource = listVariabili
+            variabiliLoaded = True
 
         Catch ex As Exception
             ' Any failure here, such as a missing file, a missing attribute or a bad number, ends
@@ -233,7 +235,8 @@ Public Class frmVariabili
 
     Private Sub listVariables_SelectionChanged(sender As Object, e As EventArgs) Handles listVariables.SelectionChanged
         Dim item As Variabile
-        ' Assumes a selected row and uses its index directly as the position in listVariabili.
+        ' Returns when no row is selected, else uses its index directly as the position in listVariabili.
+        If listVariables.SelectedRows.Count = 0 Then Return
         item = listVariabili(listVariables.SelectedRows(0).Index)
 
         txtLabel.Text = item.Label
@@ -316,11 +319,17 @@ Public Class frmVariabili
         Dim item As Variabile
         item = listVariabili(listVariables.SelectedRows(0).Index)
 
+        ' Empty or non-numeric location text is reported and nothing is written to the item.
+        Dim register As Integer
+        Try
+            register = CInt(txtLocationReg.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Return
+        End Try
         item.Label = txtLabel.Text
         item.Type = txtType.Text
-        ' Empty or non-numeric text throws here. By then Label and Type have already been written
-        ' to the item.
-        item.Register = CInt(txtLocationReg.Text)
+        item.Register = register
         item.FormatType = txtFormatType.Text
         ' A Type text outside these cases leaves RegisterType as it was.
         Select Case txtType.Text
@@ -439,12 +448,13 @@ Public Class frmVariabili
 
 
     ''' <summary>
-    ''' All three lists are written every time the form closes, whichever way it was closed. Each
+    ''' The lists are written every time the form closes, whichever way it was closed; the variable
+    ''' list only when it was loaded in full. Each
     ''' file is replaced with the full list, defaults included.
     ''' </summary>
     Private Sub frmVariabili_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         'Scrivi le strutture nei file xml
-        ToXMLVariabili()
+        If variabiliLoaded Then ToXMLVariabili()
         ToXMLVariabiliString()
         ToXMLVariabiliText()
     End Sub

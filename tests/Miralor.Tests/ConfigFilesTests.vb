@@ -47,6 +47,10 @@ Public Class ConfigFilesTests
                    f.listVariables.CurrentRow = f.listVariables.Rows(3)
                    f.txtLabel.Text = "Pump & valve"
                    f.btnSave.PerformClick()
+                   ' An empty location is refused before any field of the variable changes.
+                   f.txtLabel.Text = "Lost"
+                   f.txtLocationReg.Text = ""
+                   f.btnSave.PerformClick()
                    f.Variables.SelectedPage = f.Variables.Pages(1)
                    f.listStrings.CurrentRow = f.listStrings.Rows(2)
                    f.txtString.Text = ""

@@ -51,17 +51,18 @@ Public Class frmWatch
 
         For Each row As DataGridViewRow In DataGridView_Reg.Rows
             Dim address As String = CStr(row.Cells(0).Value)
-            Dim indice As Integer = 0
+            Dim indice As Integer = -1
             For Each _r As RegisterLine In lineslist
                 If _r.Address = address Then
                     indice = lineslist.IndexOf(_r)
                     Exit For
                 End If
             Next
-            ' An address with no match in lineslist leaves indice at 0, so that row becomes the
-            ' first entry.
-            r = lineslist.Item(indice)
-            templist.Add(r)
+            ' An address with no match in lineslist leaves indice at -1, so that row is dropped.
+            If indice >= 0 Then
+                r = lineslist.Item(indice)
+                templist.Add(r)
+            End If
         Next
 
         reglist = templist
@@ -130,6 +131,9 @@ Public Class frmWatch
         ' SelectedIndex is used directly as a lineslist index; with nothing selected it is -1.
         Dim itemindex As Integer = ComboBox_SelectReg.SelectedIndex
         Dim itemselected = ComboBox_SelectReg.SelectedItem
+        If itemindex < 0 Then
+            Exit Sub
+        End If
         LoadDataGrid(itemindex)
     End Sub
 
@@ -210,10 +214,13 @@ Public Class frmWatch
             ' the worker waits until it returns.
             Me.Invoke(New MethodInvoker(AddressOf startUpdate))
             If UpdateSpeed_txt.Text <> "" Then
-                ' The interval is read from the text box on every cycle. Convert.ToInt16 caps it
-                ' at 32767 ms and throws on text that is not a number. Empty text gives Sleep(0),
+                ' The interval is read from the text box on every cycle. Text that is not a
+                ' non-negative whole number gives no pause. Empty text gives Sleep(0),
                 ' so reads follow each other with no pause.
-                Sleep(Convert.ToInt16(UpdateSpeed_txt.Text))
+                Dim interval As Integer
+                If Integer.TryParse(UpdateSpeed_txt.Text, interval) AndAlso interval >= 0 Then
+                    Sleep(interval)
+                End If
             Else
                 Sleep(0)
             End If

@@ -250,7 +250,7 @@ Public Class frmScanMaster
 
                 End If
 
-                Return New Byte() {CByte("h")}
+                Return New Byte() {CByte(AscW("h"c))}
             End If
 
         End If

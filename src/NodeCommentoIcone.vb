@@ -111,10 +111,10 @@ Public Class NodeCommentoIcone
     End Sub
 
     ''' <summary>
-    ''' This checks only that the image component exists, not whether ImageCommento holds an image.
+    ''' True when ImageCommento holds an image, which is set only for a block with a comment.
     ''' </summary>
     Public Function HasComment() As Boolean
-        If _imageCommento IsNot Nothing Then Return True Else Return False
+        If _imageCommento IsNot Nothing AndAlso _imageCommento.Image IsNot Nothing Then Return True Else Return False
     End Function
     ''' <summary>
     ''' Overridden with an empty body, so this override writes no state into the diagram XML.

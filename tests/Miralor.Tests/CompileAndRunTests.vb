@@ -3,8 +3,8 @@ Imports MindFusion.Diagramming
 Imports MindFusion.Diagramming.WinForms
 
 ''' <summary>
-''' Compile and download (jobs 12-14), run to breakpoint, animate and the register panel (jobs
-''' 15-16), on diagrams built as the drop and frmData build them, against the device stand-in.
+''' Compile and download, run to breakpoint, animate and the register panel, on diagrams built
+''' as the drop and frmData build them, against the device stand-in.
 ''' </summary>
 <Collection("device")>
 Public Class CompileAndRunTests

@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports System.Xml.Serialization
 
 ''' <summary>
-''' Variables, scheduler, display pages and tables (jobs 19-22): each window opened from the ribbon,
+''' Variables, scheduler, display pages and tables: each window opened from the ribbon,
 ''' its edits written to its file on close and read back when it opens again.
 ''' </summary>
 Public Class ConfigFilesTests

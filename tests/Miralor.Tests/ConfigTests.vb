@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>The Config window against the device stand-in, as the ribbon opens it (job 18).</summary>
+''' <summary>The Config window against the device stand-in, as the ribbon opens it.</summary>
 <Collection("device")>
 Public Class ConfigTests
 

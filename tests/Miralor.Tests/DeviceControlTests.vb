@@ -1,4 +1,4 @@
-''' <summary>Run, Stop and Halt/Step from the ribbon against the device stand-in (job 15).</summary>
+''' <summary>Run, Stop and Halt/Step from the ribbon against the device stand-in.</summary>
 <Collection("device")>
 Public Class DeviceControlTests
 

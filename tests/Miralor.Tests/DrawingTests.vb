@@ -4,7 +4,7 @@ Imports MindFusion.Diagramming
 Imports MindFusion.Diagramming.WinForms
 
 ''' <summary>
-''' Drawing and editing a program (jobs 7-9): palette drops, block fields in frmData and Dati.xml,
+''' Drawing and editing a program: palette drops, block fields in frmData and Dati.xml,
 ''' the link rules, protected nodes, copy and paste, and the checks frmData makes before saving.
 ''' </summary>
 Public Class DrawingTests

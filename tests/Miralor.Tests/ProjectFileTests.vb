@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports MindFusion.Diagramming
 Imports MindFusion.Diagramming.WinForms
 
-''' <summary>The project file: Save, Open, New and the closing prompt (jobs 10-11).</summary>
+''' <summary>The project file: Save, Open, New and the closing prompt.</summary>
 Public Class ProjectFileTests
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>frmSearch against the device stand-in: TCP connect, discovery, Set as controller, Set IP (jobs 3-6).</summary>
+''' <summary>frmSearch against the device stand-in: TCP connect, discovery, Set as controller, Set IP.</summary>
 <Collection("device")>
 Public Class SearchTests
 

@@ -1,4 +1,4 @@
-''' <summary>The program's start (job 1 and 2) and the data files it reads.</summary>
+''' <summary>The program's start and the data files it reads.</summary>
 Public Class StartTests
 
     <Fact>

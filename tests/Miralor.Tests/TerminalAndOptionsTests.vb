@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>The Modbus terminal against the device stand-in (job 17), Options and the log (job 23).</summary>
+''' <summary>The Modbus terminal against the device stand-in, Options and the log.</summary>
 <Collection("device")>
 Public Class TerminalAndOptionsTests
 

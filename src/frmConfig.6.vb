@@ -37,34 +37,34 @@ Partial Public Class frmConfig
                         Next
                         WriteRegister(Me.Address_txt.Text, 13, valB)
                     Case 38, 39, 40
-                        Dim prova As New List(Of Byte)
+                        Dim outputTypes As New List(Of Byte)
                         ' Channels are added in swapped pairs (1, 0, 3, 2, …), so the odd channel
                         ' of each pair always comes first; keep this pairing when adding channels.
                         ' The 8 OUT model sends 2 bytes, the 16 OUT model 4 and the 8 IN 8 OUT
                         ' model 8.
                         If cell = 38 Then
                             'CONFI IMPULSIVO 8 OUT
-                            prova.Add(CType(TypeOut_combo1.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo0.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo1.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo0.SelectedItem.Value, Byte))
                         ElseIf cell = 39 Then
                             'CONFI IMPULSIVO 16 OUT 
-                            prova.Add(CType(TypeOut_combo1.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo0.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo3.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo2.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo1.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo0.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo3.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo2.SelectedItem.Value, Byte))
 
                         ElseIf cell = 40 Then
                             'CONFI IMPULSIVO 8 IN 8 OUT 
-                            prova.Add(CType(TypeOut_combo1.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo0.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo3.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo2.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo5.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo4.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo7.SelectedItem.Value, Byte))
-                            prova.Add(CType(TypeOut_combo6.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo1.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo0.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo3.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo2.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo5.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo4.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo7.SelectedItem.Value, Byte))
+                            outputTypes.Add(CType(TypeOut_combo6.SelectedItem.Value, Byte))
                         End If
-                        WriteRegisters(245, 30, prova.ToArray())
+                        WriteRegisters(245, 30, outputTypes.ToArray())
                     Case 51, 52
                         Dim valB As Integer = 0
                         ' Same mask for four channels, so the value stays between 0 and 15.

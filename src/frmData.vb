@@ -119,13 +119,13 @@ Public Class frmData
                         ' Spaces become underscores so that the suffixes can be added. The label's
                         ' Text keeps the original name, and that is the name written to Dati.xml.
                         labelName = Replace(ele2.GetAttribute("name"), " ", "_")
-                        Dim pippoL As Telerik.WinControls.UI.RadLabel = New Telerik.WinControls.UI.RadLabel
-                        pippoL.Name = labelName
-                        pippoL.Text = ele2.GetAttribute("name")
-                        pippoL.Left = 30
-                        pippoL.Top = top
-                        pippoL.AutoSize = True
-                        Me.Controls.Add(pippoL)
+                        Dim fieldLabel As Telerik.WinControls.UI.RadLabel = New Telerik.WinControls.UI.RadLabel
+                        fieldLabel.Name = labelName
+                        fieldLabel.Text = ele2.GetAttribute("name")
+                        fieldLabel.Left = 30
+                        fieldLabel.Top = top
+                        fieldLabel.AutoSize = True
+                        Me.Controls.Add(fieldLabel)
 
 
                         '//////////////////////////////////////////////////////////////////////////////////////////////
@@ -134,9 +134,9 @@ Public Class frmData
                         'aggiunta ComboBox e Button per Table Component 
                         If ele2.GetAttribute("withComboTypeValue") = "true" And ele2.GetAttribute("tableList") = "true" Then
 
-                            Dim pippoCB As ComboBox
-                            pippoCB = New ComboBox
-                            pippoCB.Name = labelName & "_tab"
+                            Dim tableCombo As ComboBox
+                            tableCombo = New ComboBox
+                            tableCombo.Name = labelName & "_tab"
                             Dim xmlFile_Tab As String
                             Dim xmlDoc_Tab As XmlDocument = New XmlDocument
                             xmlFile_Tab = My.Settings.DirectoryXml & "Tables.xml"
@@ -165,62 +165,62 @@ Public Class frmData
                                     n = n + 1
                                     ' Each pass rebinds to the whole dictionary. An empty
                                     ' ListTables leaves the combo without a data source.
-                                    pippoCB.DataSource = New BindingSource(dict, Nothing)
+                                    tableCombo.DataSource = New BindingSource(dict, Nothing)
                                 Next
                             Else
-                                pippoCB.DataSource = Nothing
+                                tableCombo.DataSource = Nothing
                             End If
 
-                            pippoCB.DisplayMember = "Value"
-                            pippoCB.ValueMember = "Key"
-                            pippoCB.Width = 100
-                            pippoCB.Left = 100
-                            pippoCB.Top = top
-                            pippoCB.AutoCompleteMode = AutoCompleteMode.Suggest
+                            tableCombo.DisplayMember = "Value"
+                            tableCombo.ValueMember = "Key"
+                            tableCombo.Width = 100
+                            tableCombo.Left = 100
+                            tableCombo.Top = top
+                            tableCombo.AutoCompleteMode = AutoCompleteMode.Suggest
                             ' aggiunta della combobox alla form
-                            Me.Controls.Add(pippoCB)
+                            Me.Controls.Add(tableCombo)
 
                             'aggiunta della btnTable alla form
                             If ele2.GetAttribute("withButtonTable") = "true" Then
-                                Dim pippoBTN As Telerik.WinControls.UI.RadButton = New Telerik.WinControls.UI.RadButton
-                                pippoBTN.Name = labelName & "_btnTable"
-                                pippoBTN.Text = "Table"
-                                pippoBTN.Width = 40
-                                pippoBTN.Left = 200
-                                pippoBTN.Top = top
+                                Dim tableButton As Telerik.WinControls.UI.RadButton = New Telerik.WinControls.UI.RadButton
+                                tableButton.Name = labelName & "_btnTable"
+                                tableButton.Text = "Table"
+                                tableButton.Width = 40
+                                tableButton.Left = 200
+                                tableButton.Top = top
                                 ' btnTable_click finds this combo by replacing "_btnTable" with
                                 ' "_tab", so both names must come from the same labelName.
-                                AddHandler pippoBTN.Click, AddressOf btnTable_click
-                                Me.Controls.Add(pippoBTN)
+                                AddHandler tableButton.Click, AddressOf btnTable_click
+                                Me.Controls.Add(tableButton)
                             End If
 
                         Else
 
                             If ele2.GetAttribute("type") = "comboBox" Then
 
-                                Dim pippoCB As ComboBox
-                                pippoCB = New ComboBox
-                                pippoCB.Name = labelName & "_value"
-                                pippoCB.Left = 100
-                                pippoCB.Width = 100
-                                pippoCB.Top = top
+                                Dim valueCombo As ComboBox
+                                valueCombo = New ComboBox
+                                valueCombo.Name = labelName & "_value"
+                                valueCombo.Left = 100
+                                valueCombo.Width = 100
+                                valueCombo.Top = top
 
                                 ' The name is matched without regard to case. cbSource_Validating
                                 ' itself acts only for the "move" action.
                                 If labelName.ToLower.Contains("source") Or labelName.ToLower.Contains("dest") Then
-                                    AddHandler pippoCB.Validating, AddressOf cbSource_Validating
+                                    AddHandler valueCombo.Validating, AddressOf cbSource_Validating
                                 End If
 
                                 If ele2.GetAttribute("comboItemsName") = "RUN_TIME" Then
                                     If Not (diagramPages Is Nothing) Then
                                         For Each idx In diagramPages
-                                            If idx <> "main" Then pippoCB.Items.Add(idx)
+                                            If idx <> "main" Then valueCombo.Items.Add(idx)
                                         Next
                                     End If
 
                                     ' Typing "main" by hand is refused as well, because it was
                                     ' never listed.
-                                    AddHandler pippoCB.Validating, AddressOf ValidatingNotMain
+                                    AddHandler valueCombo.Validating, AddressOf ValidatingNotMain
                                 ElseIf ele2.GetAttribute("comboItemsName") = "RUN_TIME_REG" Then
                                     'Join registri a runtime
                                     Dim dsRegGroup = (From regLine In Generic.RegLinesTable
@@ -234,20 +234,20 @@ Public Class frmData
                                     End If
 
                                     'alimentazione combo
-                                    pippoCB.DataSource = New BindingSource(dsRegGroup, Nothing)
+                                    valueCombo.DataSource = New BindingSource(dsRegGroup, Nothing)
                                     ' cbSelectedIndexChanged reads SelectedItem.TipoDato, so the
                                     ' bound items must keep the Registro and TipoDato members.
-                                    pippoCB.DisplayMember = "Registro"
-                                    pippoCB.ValueMember = "TipoDato"
+                                    valueCombo.DisplayMember = "Registro"
+                                    valueCombo.ValueMember = "TipoDato"
 
-                                    pippoCB.SelectedIndex = -1
-                                    pippoCB.Text = ""
+                                    valueCombo.SelectedIndex = -1
+                                    valueCombo.Text = ""
 
                                     ' The handlers are attached only after binding and clearing.
                                     ' That way the automatic first selection pushes no type into
                                     ' the _type combo.
-                                    AddHandler pippoCB.SelectedIndexChanged, AddressOf cbSelectedIndexChanged
-                                    AddHandler pippoCB.KeyPress, AddressOf cbValue_KeyPress
+                                    AddHandler valueCombo.SelectedIndexChanged, AddressOf cbSelectedIndexChanged
+                                    AddHandler valueCombo.KeyPress, AddressOf cbValue_KeyPress
                                 Else
 
                                     Dim e3Nodes As XmlNodeList
@@ -264,22 +264,22 @@ Public Class frmData
                                                 dict.Add(subEle2.GetAttribute("value"), subEle2.GetAttribute("nome"))
                                             Next
 
-                                            pippoCB.DataSource = New BindingSource(dict, Nothing)
-                                            pippoCB.DisplayMember = "Value"
-                                            pippoCB.ValueMember = "Key"
-                                            pippoCB.AutoCompleteMode = AutoCompleteMode.Suggest
+                                            valueCombo.DataSource = New BindingSource(dict, Nothing)
+                                            valueCombo.DisplayMember = "Value"
+                                            valueCombo.ValueMember = "Key"
+                                            valueCombo.AutoCompleteMode = AutoCompleteMode.Suggest
                                         End If
 
                                     Next
                                     'default per combo
                                     If ele2.GetAttribute("default") <> "" Then
-                                        pippoCB.Tag = ele2.GetAttribute("default")
+                                        valueCombo.Tag = ele2.GetAttribute("default")
                                     End If
 
-                                    AddHandler pippoCB.KeyPress, AddressOf cbValue_KeyPress
+                                    AddHandler valueCombo.KeyPress, AddressOf cbValue_KeyPress
                                 End If
 
-                                Me.Controls.Add(pippoCB)
+                                Me.Controls.Add(valueCombo)
 
 
                             Else
@@ -320,31 +320,31 @@ Public Class frmData
                                         top += rwAddr.Height - 30
 
                                     Else
-                                        Dim pippoTB As TextBox
-                                        pippoTB = New TextBox
+                                        Dim valueTextBox As TextBox
+                                        valueTextBox = New TextBox
 
-                                        pippoTB.Name = labelName & "_value"
-                                        pippoTB.Left = 100
-                                        pippoTB.Top = top
+                                        valueTextBox.Name = labelName & "_value"
+                                        valueTextBox.Left = 100
+                                        valueTextBox.Top = top
 
                                         If ele2.GetAttribute("default") <> "" Then
-                                            pippoTB.Text = ele2.GetAttribute("default").ToString()
+                                            valueTextBox.Text = ele2.GetAttribute("default").ToString()
                                         End If
 
                                         ' Both width and height must be present for a multiline
                                         ' box. It follows the same spacing rule as above.
                                         If ele2.HasAttribute("width") And ele2.HasAttribute("height") Then
-                                            pippoTB.Multiline = True
-                                            pippoTB.Width = Integer.Parse(ele2.GetAttribute("width"))
-                                            pippoTB.Height = Integer.Parse(ele2.GetAttribute("height"))
-                                            pippoTB.ScrollBars = ScrollBars.Vertical
+                                            valueTextBox.Multiline = True
+                                            valueTextBox.Width = Integer.Parse(ele2.GetAttribute("width"))
+                                            valueTextBox.Height = Integer.Parse(ele2.GetAttribute("height"))
+                                            valueTextBox.ScrollBars = ScrollBars.Vertical
 
-                                            top += pippoTB.Height - 30
+                                            top += valueTextBox.Height - 30
                                         End If
 
-                                        AddHandler pippoTB.KeyPress, AddressOf cbValue_KeyPress
+                                        AddHandler valueTextBox.KeyPress, AddressOf cbValue_KeyPress
 
-                                        Me.Controls.Add(pippoTB)
+                                        Me.Controls.Add(valueTextBox)
                                     End If
                                 End If
 
@@ -357,9 +357,9 @@ Public Class frmData
 
                         If ele2.GetAttribute("withComboTypeValue") = "true" Then
 
-                            Dim pippoCBType As ComboBox
-                            pippoCBType = New ComboBox
-                            pippoCBType.Name = labelName & "_type"
+                            Dim typeCombo As ComboBox
+                            typeCombo = New ComboBox
+                            typeCombo.Name = labelName & "_type"
 
                             Dim e3Nodes As XmlNodeList
                             e3Nodes = xmlDoc.SelectNodes("dati/combos/combo")
@@ -376,18 +376,18 @@ Public Class frmData
                                         dict.Add(subEle2.GetAttribute("value"), subEle2.GetAttribute("nome"))
                                     Next
 
-                                    pippoCBType.DataSource = New BindingSource(dict, Nothing)
-                                    pippoCBType.DisplayMember = "Value"
-                                    pippoCBType.ValueMember = "Key"
-                                    pippoCBType.Width = 100
-                                    pippoCBType.Left = 250
-                                    pippoCBType.Top = top
-                                    pippoCBType.AutoCompleteMode = AutoCompleteMode.Suggest
+                                    typeCombo.DataSource = New BindingSource(dict, Nothing)
+                                    typeCombo.DisplayMember = "Value"
+                                    typeCombo.ValueMember = "Key"
+                                    typeCombo.Width = 100
+                                    typeCombo.Left = 250
+                                    typeCombo.Top = top
+                                    typeCombo.AutoCompleteMode = AutoCompleteMode.Suggest
                                     ' Every key is swallowed, so the type can only be picked from
                                     ' the list.
-                                    AddHandler pippoCBType.KeyPress, AddressOf comboBox_KeyPress
-                                    AddHandler pippoCBType.SelectedIndexChanged, AddressOf cbTypeSelectedIndexChanged
-                                    Me.Controls.Add(pippoCBType)
+                                    AddHandler typeCombo.KeyPress, AddressOf comboBox_KeyPress
+                                    AddHandler typeCombo.SelectedIndexChanged, AddressOf cbTypeSelectedIndexChanged
+                                    Me.Controls.Add(typeCombo)
                                 End If
                             Next
 
@@ -395,14 +395,14 @@ Public Class frmData
 
 
                         If ele2.GetAttribute("withButtonMask") = "true" Then
-                            Dim pippoBTN As Telerik.WinControls.UI.RadButton = New Telerik.WinControls.UI.RadButton
-                            pippoBTN.Name = labelName & "_btn"
-                            pippoBTN.Text = "Mask"
-                            pippoBTN.Width = 40
-                            pippoBTN.Left = 200
-                            pippoBTN.Top = top
-                            AddHandler pippoBTN.Click, AddressOf btnmask_click
-                            Me.Controls.Add(pippoBTN)
+                            Dim maskButton As Telerik.WinControls.UI.RadButton = New Telerik.WinControls.UI.RadButton
+                            maskButton.Name = labelName & "_btn"
+                            maskButton.Text = "Mask"
+                            maskButton.Width = 40
+                            maskButton.Left = 200
+                            maskButton.Top = top
+                            AddHandler maskButton.Click, AddressOf btnmask_click
+                            Me.Controls.Add(maskButton)
 
                         End If
 

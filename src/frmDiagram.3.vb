@@ -433,11 +433,11 @@ Partial Public Class frmDiagram
                 ' The first three lines go to Text1 and any further lines to Text2.
                 If iLine < 3 Then
                     If arr(iLine).Contains("Coil") Then
-                        Dim my8 As Integer
+                        Dim posR As Integer
                         ' If "%R" is missing, IndexOf returns -1 and the line is left as it is.
-                        my8 = arr(iLine).IndexOf("%R") 'devo togliere "%R"
-                        If my8 >= 0 Then
-                            arr(iLine) = arr(iLine).Remove(my8, 2)
+                        posR = arr(iLine).IndexOf("%R") 'devo togliere "%R"
+                        If posR >= 0 Then
+                            arr(iLine) = arr(iLine).Remove(posR, 2)
                         End If
                     End If
                     infoCommento.Text1 = infoCommento.Text1 & arr(iLine) & vbCrLf

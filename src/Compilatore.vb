@@ -369,10 +369,10 @@ Public Class Compilatore
         valore = valore + partebassa
 
         If ConSegno Then
-            If valore < 32768 Then
+            If valore <= MAXINT_2 Then
                 Return valore
             Else
-                Return valore - 65536
+                Return valore - OFFSET_2
             End If
         Else
             Return valore
@@ -405,7 +405,7 @@ Public Class Compilatore
         Dim valori_rit(1) As Byte
 
 
-        If valore < 0 Then valore = 65536 + valore
+        If valore < 0 Then valore = OFFSET_2 + valore
 
         Dim parte_intera As Double
         Dim resto As Double
@@ -564,7 +564,7 @@ Public Class Compilatore
         valore = valore + BL
 
         If ConSegno Then
-            If valore >= 2147483648 Then valore = valore - OFFSET_4
+            If valore > MAXINT_4 Then valore = valore - OFFSET_4
         End If
 
         Return valore

@@ -156,6 +156,13 @@ Public Class Validazione
 
     End Function
     ''' <summary>
+    ''' The text a box would hold once the key replaces its selection at the caret. The box is a
+    ''' TextBox or a RadTextBox, both read through the same members.
+    ''' </summary>
+    Private Shared Function TestoConTasto(box As Object, key As Char) As String
+        Return box.Text.Remove(box.SelectionStart, box.SelectionLength).Insert(box.SelectionStart, key.ToString())
+    End Function
+    ''' <summary>
     ''' True means too long: tb_KeyPress assigns the result to e.Handled, so the key is dropped once
     ''' the text would exceed 10 characters.
     ''' </summary>
@@ -278,8 +285,7 @@ Public Class Validazione
                     Else
                         ' The candidate text replaces the current selection with the key at the
                         ' caret; Handled = True discards the key.
-                        Dim tbPort As Telerik.WinControls.UI.RadTextBox = CType(sender, Telerik.WinControls.UI.RadTextBox)
-                        e.Handled = Not ScritturaPorta(tbPort.Text.Remove(tbPort.SelectionStart, tbPort.SelectionLength).Insert(tbPort.SelectionStart, e.KeyChar.ToString()))
+                        e.Handled = Not ScritturaPorta(TestoConTasto(sender, e.KeyChar))
                     End If
 
 
@@ -296,8 +302,7 @@ Public Class Validazione
                         'handle backspace key as needed
                         e.Handled = True
                     Else
-                        Dim tbNode As Telerik.WinControls.UI.RadTextBox = CType(sender, Telerik.WinControls.UI.RadTextBox)
-                        e.Handled = Not ScritturaIDDevice(tbNode.Text.Remove(tbNode.SelectionStart, tbNode.SelectionLength).Insert(tbNode.SelectionStart, e.KeyChar.ToString()))
+                        e.Handled = Not ScritturaIDDevice(TestoConTasto(sender, e.KeyChar))
                     End If
 
 
@@ -312,8 +317,7 @@ Public Class Validazione
                         'handle backspace key as needed
                         e.Handled = True
                     Else
-                        Dim tbAddr As Windows.Forms.TextBox = CType(sender, Windows.Forms.TextBox)
-                        e.Handled = Not ScritturaIDDevice(tbAddr.Text.Remove(tbAddr.SelectionStart, tbAddr.SelectionLength).Insert(tbAddr.SelectionStart, e.KeyChar.ToString()))
+                        e.Handled = Not ScritturaIDDevice(TestoConTasto(sender, e.KeyChar))
                     End If
 
                 ' Digits only, no length limit, and no Validating rule for these names.
@@ -342,8 +346,7 @@ Public Class Validazione
 
                         ' The 10-character cap covers typed text only; the backslashes added on
                         ' Validating can take it to 12, e.g. abcdefghij becomes \abcdefghij\.
-                        Dim tbFolder As Windows.Forms.TextBox = CType(sender, Windows.Forms.TextBox)
-                        e.Handled = ScritturaDeviceLogFolder(tbFolder.Text.Remove(tbFolder.SelectionStart, tbFolder.SelectionLength).Insert(tbFolder.SelectionStart, e.KeyChar.ToString()))
+                        e.Handled = ScritturaDeviceLogFolder(TestoConTasto(sender, e.KeyChar))
                     End If
             End Select
 

@@ -454,24 +454,30 @@ Partial Public Class frmConfig
             Do While singleupdate
 
                 ' Invoke runs UpdateCampi2 on the UI thread and blocks until it finishes, so polls
-                ' never overlap.
+                ' never overlap. The LED and the loop speed are read and set there too.
                 Me.Invoke(New MethodInvoker(AddressOf UpdateCampi2))
-                If btn_led.BackColor = Color.Orange Then
-                    btn_led.BackColor = Color.LawnGreen
-                ElseIf btn_led.BackColor = Color.LawnGreen Then
-                    btn_led.BackColor = Color.Orange
-                End If
-                If LoopSpeed_txt.Text <> "" Then
+                Dim loopSpeed As String = ""
+                Me.Invoke(New MethodInvoker(Sub()
+                                                If btn_led.BackColor = Color.Orange Then
+                                                    btn_led.BackColor = Color.LawnGreen
+                                                ElseIf btn_led.BackColor = Color.LawnGreen Then
+                                                    btn_led.BackColor = Color.Orange
+                                                End If
+                                                loopSpeed = LoopSpeed_txt.Text
+                                            End Sub))
+                If loopSpeed <> "" Then
                     ' Any exception ends the loop and turns the LED red, including a non-numeric
                     ' or out-of-range loop speed. An empty field only yields between polls.
-                    Thread.Sleep(System.Convert.ToInt16(LoopSpeed_txt.Text))
+                    Thread.Sleep(System.Convert.ToInt16(loopSpeed))
                 Else
                     Thread.Sleep(0)
                 End If
 
             Loop
+        Catch ex As ThreadAbortException
+            ' Stop and closing end the loop this way; Stop turns the LED red itself.
         Catch ex As Exception
-            btn_led.BackColor = Color.Red
+            Me.Invoke(New MethodInvoker(Sub() btn_led.BackColor = Color.Red))
         End Try
 
     End Sub

@@ -175,7 +175,7 @@ Public Class frmScanMaster
         ElseIf ConnectionType = Device.ConnectionType.SocketTcp Then
 
             ' Without a connected client, every address counts as not found.
-            If Generic.TcpClient Is Nothing OrElse Generic.TcpClient.Client Is Nothing Then
+            If Generic.TcpClient Is Nothing OrElse Generic.TcpClient.Client Is Nothing OrElse Not Generic.TcpClient.Connected Then
 
                 Return Nothing
 
@@ -217,11 +217,10 @@ Public Class frmScanMaster
 
             If stream.CanWrite And stream.CanRead Then
 
-                stream.Write(StringaTX.ToArray, 0, StringaTX.Count)
-
                 Dim bytes As Byte() = New [Byte](150) {}
 
                 Try
+                    stream.Write(StringaTX.ToArray, 0, StringaTX.Count)
                     ' numBytes is whatever this single Read delivered.
                     numBytes = stream.Read(bytes, 0, bytes.Length)
                 Catch ex As Exception
@@ -229,8 +228,9 @@ Public Class frmScanMaster
                 End Try
 
                 ' Offset 7 holds the reply's function code, just after the 7-byte header. A high
-                ' bit there marks an exception reply, which counts as no device.
-                If bytes(7) >= 128 Then
+                ' bit there marks an exception reply, which counts as no device, as does a reply
+                ' too short to hold it (a closed connection reads 0 bytes).
+                If numBytes < 8 OrElse bytes(7) >= 128 Then
                     Return Nothing
                 Else
                     ' Starts at offset 6, so the returned bytes begin with the unit byte and drop

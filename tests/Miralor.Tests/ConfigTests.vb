@@ -32,6 +32,20 @@ Public Class ConfigTests
                    Assert.Equal("MIRALOR", f.NetBiosName_txt.Text)
                    Assert.Equal({"127", "0", "0", "1"}, {f.IPAddress_txt1.Text, f.IPAddress_txt2.Text, f.IPAddress_txt3.Text, f.IPAddress_txt4.Text})
                    Assert.Equal({"1", "0", "1"}, {f.Status_btn0.Text, f.Status_btn1.Text, f.Status_btn2.Text})
+
+                   ' Continuous refresh touches the controls only on their own thread.
+                   Control.CheckForIllegalCrossThreadCalls = True
+                   Try
+                       f.LoopSpeed_txt.Text = "10"
+                       f.start_btn.PerformClick()
+                       Ui.Pump(1000)
+                       Assert.Contains(f.btn_led.BackColor, {Drawing.Color.Orange, Drawing.Color.LawnGreen})
+                       f.stop_btn.PerformClick()
+                       Ui.Pump()
+                       Assert.Equal(Drawing.Color.Red, f.btn_led.BackColor)
+                   Finally
+                       Control.CheckForIllegalCrossThreadCalls = False
+                   End Try
                End Sub)
     End Sub
 
@@ -73,6 +87,19 @@ Public Class ConfigTests
                    Dim lines = s.txt_result.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
                    Assert.Equal({"Searching...", "--> Master at address 1", "--> Slave found at address 245", "--> Slave found at address 255"}, lines)
                    Assert.True(s.btn_scan.Enabled)
+
+                   ' A peer that closes the connection answers nothing, so no slave is found and
+                   ' the scan goes on to the end.
+                   Dim peer As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                   peer.Start()
+                   Generic.TcpClient = New Net.Sockets.TcpClient("127.0.0.1", CType(peer.LocalEndpoint, Net.IPEndPoint).Port)
+                   peer.AcceptTcpClient().Close()
+                   peer.Stop()
+                   s.txt_result.Clear()
+                   s.txt_first_add.Text = "7"
+                   s.txt_last_add.Text = "9"
+                   s.btn_scan.PerformClick()
+                   Assert.Equal({"Searching...", " 0"}, s.txt_result.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries))
                End Sub)
     End Sub
 

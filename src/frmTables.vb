@@ -68,9 +68,10 @@ Public Class frmTables
     End Sub
 
     Private Sub loadPoints()
-        ' The text converts implicitly to Integer, so non-numeric text throws here. The range 2 to
-        ' 26 matches the 26 rows laid out in the designer, where rows 1 and 2 are always visible.
-        Dim intPoint As Integer = IIf(TextBox_NPoints.Text <> "", TextBox_NPoints.Text, 0)
+        ' Empty or non-numeric text counts as 0 points. The range 2 to 26 matches the 26 rows laid
+        ' out in the designer, where rows 1 and 2 are always visible.
+        Dim intPoint As Integer
+        Integer.TryParse(TextBox_NPoints.Text, intPoint)
         If intPoint < 2 Or intPoint > 26 Then
             MessageBox.Show(GetResource("840")) ' "Non è possibile definire la Tabella con meno di 2 punti o con piú di 26 punti. (Lookup)"
         Else
@@ -108,13 +109,19 @@ Public Class frmTables
 
         If ComboBox_Name.Text <> "" Then
             tabComponent.Name = ComboBox_Name.Text
-            tabComponent.NPorte = TextBox_NPoints.Text
+            Try
+                tabComponent.NPorte = TextBox_NPoints.Text
 
-            For np = 1 To tabComponent.NPorte
-                ' Box text converts implicitly to Double, so non-numeric text throws here.
-                listInput.Add(CType(Panel1.Controls("TextBox_Input" & np.ToString), TextBox).Text)
-                listOutput.Add(CType(Panel1.Controls("TextBox_Output" & np.ToString), TextBox).Text)
-            Next
+                For np = 1 To tabComponent.NPorte
+                    ' Box text converts implicitly to Double. Non-numeric text, or a point count
+                    ' past the 26 rows, adds no table.
+                    listInput.Add(CType(Panel1.Controls("TextBox_Input" & np.ToString), TextBox).Text)
+                    listOutput.Add(CType(Panel1.Controls("TextBox_Output" & np.ToString), TextBox).Text)
+                Next
+            Catch
+                MessageBox.Show(GetResource("561"))
+                Exit Sub
+            End Try
 
             tabComponent.Input = listInput
             tabComponent.Output = listOutput
@@ -356,7 +363,8 @@ Public Class frmTables
     End Sub
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
-        ' If the name is empty, this shows the warning, but the form still closes below.
+        ' If the name is empty or a value is refused, this shows the message, but the form still
+        ' closes below.
         Button_Forward_Click(sender, e) 'aggiunto alla lista aggiornato
 
         ToXMLPages() 'GENERA XML aggiornato per XMl reader /COMPILER Java

@@ -249,6 +249,19 @@ Public Class ConfigFilesTests
                    Ui.Pump()
                    Assert.Equal(2, Ui.Messages.Where(Function(m) m.Contains(Generic.GetResource("840"))).Count())
                    Assert.True(t.Panel1.Controls("TextBox_Input26").Visible)
+
+                   ' Text that is not a number is refused with a message, and adds no table.
+                   t.TextBox_NPoints.Text = "x"
+                   t.ComboBox_Name.Text = "T"
+                   t.TextBox_NPoints.Text = "27"
+                   t.Button_Forward.PerformClick()
+                   t.TextBox_NPoints.Text = "2"
+                   t.Panel1.Controls("TextBox_Input1").Text = "a"
+                   t.Button_Forward.PerformClick()
+                   Ui.Pump()
+                   Assert.Equal(4, Ui.Messages.Where(Function(m) m.Contains(Generic.GetResource("840"))).Count())
+                   Assert.Equal(2, Ui.Messages.Where(Function(m) m.Contains(Generic.GetResource("561"))).Count())
+                   Assert.Empty(t.TableList.Items)
                End Sub)
     End Sub
 

@@ -230,6 +230,12 @@ Public Class frmSearch
             ' 17 bytes are read from EEPROM address 156 but only the first 15 form the name; for
             ' IDs 9560 and 9570 the stored name is left empty.
             array_byte = readEprom(txt_nodeID.Text, 156, 17)
+            If array_byte Is Nothing Then
+                MessageBox.Show(Application.OpenForms("frmSearch"), GetResource("845"))
+                Me.DialogResult = DialogResult.Cancel
+                Me.Close()
+                Exit Sub
+            End If
             Dim device_name = ""
             For i = 0 To 14
                 device_name = device_name & leggi_tabella_valori_ascii(array_byte(i))
@@ -415,13 +421,15 @@ Public Class frmSearch
                     content = content & leggi_tabella_valori_ascii(msg(a))
                 Next
             Catch ex As SocketException
-                ' 10040 is the Winsock code for a datagram larger than the receive buffer.
+                ' 10040 is the Winsock code for a datagram larger than the receive buffer. A failed
+                ' receive adds no device: the offsets read in UpdateTextMessage need a whole reply.
                 If ex.ErrorCode = 10040 Then
                     content += "[truncado]"
                 Else
                     MsgBox("Error '" + ex.ErrorCode.ToString + "' " + ex.Message, MsgBoxStyle.Critical, GetResource("836"))
 
                 End If
+                Continue While
             End Try
 
             remoteIpEndPoint = DirectCast(tmpRemoteEP, IPEndPoint)
@@ -570,6 +578,10 @@ Public Class frmSearch
             Dim listabyte2 As List(Of Byte)
             listabyte2 = New List(Of Byte)()
             listabyte2 = readEprom(checkId, 19, 1)
+            If listabyte2 Is Nothing Then
+                MessageBox.Show(Me, GetResource("854"))
+                Exit Sub
+            End If
             Dim stato_compilazione As String = listabyte2.Item(0)
             If stato_compilazione = "85" Then
                 writeStatusBar("Release", 2)

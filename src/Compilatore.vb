@@ -663,7 +663,7 @@ fine:
     Public Sub New()
 
     End Sub
-    Public Function calcola_crc(ByVal vettore_crc() As Integer, ByVal l_buff As Byte) As Byte
+    Public Function calcola_crc(ByVal vettore_crc() As Integer, ByVal l_buff As Byte) As UInt16
 
         Dim Res As UInt16
         Dim ivc, iCh As Integer
@@ -680,6 +680,7 @@ fine:
                 End If
             Next iCh
         Next ivc
+        Return Res
 
     End Function
 

@@ -190,10 +190,10 @@ Partial Public Class frmDiagram
                 NodoImmaginiComment.Bounds = New RectangleF(diagram.FindNodeById(nodoMosso).Bounds.X + 20.0F, diagram.FindNodeById(nodoMosso).Bounds.Y + 13.0F, 60, 7)
             End If
             For i As Integer = 0 To (nCampi.Count - 1)
-                ' The first three fields go to Text1 and the rest to Text2. Removing "%R" from
-                ' Coil lines relies on the prefix being present at an index that fits in a Byte.
+                ' The first three fields go to Text1 and the rest to Text2. "%R" is removed from
+                ' Coil lines that carry it.
                 If i < 3 Then
-                    If nCampi(i).Contains("Coil") Then
+                    If nCampi(i).Contains("Coil") And nCampi(i).Contains("%R") Then
                         Dim pos As Byte = nCampi(i).IndexOf("%R")
                         nCampi(i) = nCampi(i).Remove(pos, 2)
                     End If

@@ -55,6 +55,7 @@ Public Class DeviceIoTests
         Assert.True(Compilatore.COMCheckCRC16(framed))
         framed(7) = &HB
         Assert.False(Compilatore.COMCheckCRC16(framed))
+        Assert.Equal(&HA84US, New Compilatore().calcola_crc({1, 3, 0, 0, 0, 1}, 6))
         Tabella_caratteri.carica_tabelle()
         Assert.Equal(CByte(&HA1), Compilatore.Crc8("123456789"))
     End Sub

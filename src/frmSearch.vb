@@ -421,11 +421,10 @@ Public Class frmSearch
                     content = content & leggi_tabella_valori_ascii(msg(a))
                 Next
             Catch ex As SocketException
-                ' 10040 is the Winsock code for a datagram larger than the receive buffer. A failed
-                ' receive adds no device: the offsets read in UpdateTextMessage need a whole reply.
-                If ex.ErrorCode = 10040 Then
-                    content += "[truncado]"
-                Else
+                ' 10040 is the Winsock code for a datagram larger than the receive buffer; it is not
+                ' reported. A failed receive adds no device: the offsets read in UpdateTextMessage
+                ' need a whole reply.
+                If ex.ErrorCode <> 10040 Then
                     MsgBox("Error '" + ex.ErrorCode.ToString + "' " + ex.Message, MsgBoxStyle.Critical, GetResource("836"))
 
                 End If
